@@ -549,14 +549,14 @@ others:
                             p.filename = "Windows6.1-KB" & p.KB & "-" & p.Plattform & ".msu"
                         End If
                     Case "Aurora-Product"
-                        FoundationType = Foundation.SBS2011
+                        FoundationType = SBS2011
                         If p.VersionText = "6.1.8800.1635" Then
                             p.KB = 0
                             p.filename = "(included)"
                         End If
                     Case "WinMan-WinIP-Package-TopLevel"
                         p.Is_Other_Addition_update = True
-                        p.Is_Other_Addition_name = Other_Additions.WinMan
+                        p.Is_Other_Addition_name = WinMan
                         If FileType <> "ReferenceFile " Then
                             Other_Addition_is_installed = True
                             WinMan_is_installed = True
@@ -572,7 +572,7 @@ others:
                         End If
                     Case "WIN8IP-Microsoft-Windows-WMI-Providers"
                         p.Is_Other_Addition_update = True
-                        p.Is_Other_Addition_name = Other_Additions.WinMan
+                        p.Is_Other_Addition_name = WinMan
 
                         If p.VersionText.StartsWith("7.1.7601") Then
                             p.KB = 2506143
@@ -580,7 +580,7 @@ others:
                         End If
                     Case "Agent-Package-TopLevel"
                         p.Is_Other_Addition_update = True
-                        p.Is_Other_Addition_name = Other_Additions.MSAgent
+                        p.Is_Other_Addition_name = MSAgent
                         If FileType <> "ReferenceFile " Then
                             Other_Addition_is_installed = True
                             MSAgent_is_installed = True
@@ -599,7 +599,7 @@ others:
                         p.Is_BPA_Name = "Application Server"
 
                         p.Is_Other_Addition_update = True
-                        p.Is_Other_Addition_name = Other_Additions.ClientBPA
+                        p.Is_Other_Addition_name = ClientBPA
 
                         If FileType <> "ReferenceFile " Then
                             ClientBPA_is_installed = True
@@ -699,7 +699,7 @@ others:
                         End If
 
                     Case "Fmapi-Package"
-                        p.Is_Other_Addition_name = Other_Additions.Fmapi
+                        p.Is_Other_Addition_name = Fmapi
                         p.Is_Other_Addition_update = True
 
                         If FileType <> "ReferenceFile " Then
@@ -848,7 +848,7 @@ others:
                         End If
 
                     Case "NAS-Product"
-                        FoundationType = Foundation.WSS2008
+                        FoundationType = WSS2008
                         If p.VersionText = "6.1.8800.16385" Then
                             p.KB = 0
                             p.filename = "(included)"
@@ -894,7 +894,7 @@ others:
 
                     Case "NTBackup-Package-TopLevel"
                         p.Is_Other_Addition_update = True
-                        p.Is_Other_Addition_name = Other_Additions.NTBackup
+                        p.Is_Other_Addition_name = NTBackup
 
                         If FileType <> "ReferenceFile " Then
                             Other_Addition_is_installed = True
@@ -912,7 +912,7 @@ others:
 
                     Case "NtBackup-RestoreUtility-Package-TopLevel"
                         p.Is_Other_Addition_update = True
-                        p.Is_Other_Addition_name = Other_Additions.NTBackup
+                        p.Is_Other_Addition_name = NTBackup
                         If FileType <> "ReferenceFile " Then
 
                             Other_Addition_is_installed = True
@@ -955,7 +955,7 @@ others:
                         End If
 
                     Case "Security-WindowsActivationTechnologies-Package"
-                        p.Is_Other_Addition_name = Other_Additions.WindowsActivation
+                        p.Is_Other_Addition_name = WindowsActivation
                         p.Is_Other_Addition_update = True
 
                         If FileType <> "ReferenceFile " Then
@@ -1033,7 +1033,7 @@ others:
                         p.Is_BPA_Name = "Windows Server Update Services (WSUS)"
 
                         p.Is_Other_Addition_update = True
-                        p.Is_Other_Addition_name = Other_Additions.ClientBPA
+                        p.Is_Other_Addition_name = ClientBPA
 
 
                         If FileType <> "ReferenceFile " Then
@@ -1053,14 +1053,14 @@ others:
                         End If
 
                     Case "WindowsHomeServer-Product"
-                        FoundationType = Foundation.WHS2011
+                        FoundationType = WHS2011
                         If p.VersionText = "6.1.8800.16385" Then
                             p.KB = 0
                             p.filename = "(included)"
                         End If
 
                     Case "Winhelp-Update-Client-TopLevel"
-                        p.Is_Other_Addition_name = Other_Additions.WinHelp
+                        p.Is_Other_Addition_name = WinHelp
                         p.Is_Other_Addition_update = True
 
                         If FileType <> "ReferenceFile " Then
@@ -1078,7 +1078,7 @@ others:
                         End If
 
                     Case "Winhelp-Update-Server-TopLevel"
-                        p.Is_Other_Addition_name = Other_Additions.WinHelp
+                        p.Is_Other_Addition_name = WinHelp
                         p.Is_Other_Addition_update = True
 
                         If FileType <> "ReferenceFile " Then
@@ -1245,19 +1245,19 @@ others:
 
                     If FileType <> "ReferenceFile " Then
                         Select Case Other_Addition_Updates(package1).name
-                            Case Other_Additions.BrowserChoice
+                            Case BrowserChoice
 
                                 BrowserChoice_is_installed = True
                                 If Not Other_Addition_Txt.Contains(p.Is_Other_Addition_name & vbCrLf) Then
                                     Other_Addition_Txt = Other_Addition_Txt & p.Is_Other_Addition_name & vbCrLf
                                 End If
-                            Case Other_Additions.SystemReadiness
+                            Case SystemReadiness
 
                                 SystemReadiness_is_installed = True
                                 If Not Other_Addition_Txt.Contains(p.Is_Other_Addition_name & vbCrLf) Then
                                     Other_Addition_Txt = Other_Addition_Txt & p.Is_Other_Addition_name & vbCrLf
                                 End If
-                            Case Other_Additions.AMDCoreParking
+                            Case AMDCoreParking
 
                                 AMDCoreParking_is_installed = True
                                 If Not Other_Addition_Txt.Contains(p.Is_Other_Addition_name & vbCrLf) Then

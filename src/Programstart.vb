@@ -15,7 +15,7 @@ Public Class ProgramStart
     End Sub
 
     Private Sub Linklabel_click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkLabel1.Click
-        System.Diagnostics.Process.Start(KommMediaFire)
+        System.Diagnostics.Process.Start(MelnetiaMediaFire)
     End Sub
 
     ''' <summary>
@@ -23,7 +23,7 @@ Public Class ProgramStart
     ''' as No through CancelButton.
     ''' </summary>
     Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        UpdateListVersion.Text = Komm_Update_List_version
+        UpdateListVersion.Text = Melnetia_Update_List_version
         JaClicked = False
         NeinClicked = False
         SaveText(0) = TextBox1.Text
