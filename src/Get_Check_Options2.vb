@@ -70,6 +70,15 @@ Public Class Get_Check_Options2
 
     End Sub
 
+    ''' <summary>
+    ''' Mono's ShowDialog disables every open form, and a form hidden after Show() is still open,
+    ''' so a second ShowDialog would disable the dialog itself. It is enabled again as it shows;
+    ''' on Windows it is enabled already.
+    ''' </summary>
+    Private Sub Get_Options_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Visible Then Enabled = True
+    End Sub
+
     Private Sub Get_Options_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call Update_Tooltips()
