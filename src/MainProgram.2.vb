@@ -153,7 +153,7 @@ Partial Module MainProgram
             Debug_weit = False
 
             ' These fill the KB lists that the marking loops below read, so they must run first.
-            ' Get_NFS_Updates is called later, just before its own loop.
+            ' Get_Embedded_Updates and Get_NFS_Updates are called later, just before their own loops.
             Get_Old_Updates_That_Apply()
             Get_Beta_Updates()
             Get_Updates_included_in_SP1()
@@ -163,7 +163,6 @@ Partial Module MainProgram
             Get_RSAT_Updates()
             Get_ADLDS_Updates()
             Get_VPC_Updates()
-            Get_Embedded_Updates()
             Get_WIF_Updates()
             Get_WUA_Updates()
             Get_Other_Addition_Updates()
@@ -759,6 +758,7 @@ Geht_weiter:
             Next
 
             'Embedded
+            Get_Embedded_Updates()
             If Foundation_is_Embedded Then
                 For q = 1 To NumberOfEmbedded_updates
                     For js = 1 To x
@@ -1647,7 +1647,7 @@ Naechstes_Update:
                         Pack(x).InstallTime = ""
                         Pack(x).StatusOfPack = "ADD"
                         Pack(x).StatusInfoOfPack = "Update is missing! "
-                        If (.State = "Superseded" Or .State = "Uninstall Pending") And Not DoNotIgnoreAny Then
+                        If (.State = "Superseded" Or .State = "Uninstall Pending") And DoNotIgnoreAny Then
                             Pack(x).StatusOfPack = "OK/IGNORE"
                             Pack(x).StatusInfoOfPack = "The package is copied from the reference because you checked 'do not ignore any' and /irrelevant. "
                         End If
@@ -1902,7 +1902,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .LDR_Pack And .Is_added_from_Ref
+                        Do While js <= x AndAlso .LDR_Pack And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -1937,7 +1937,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_IIS_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_IIS_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -1966,7 +1966,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_MSMQ_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_MSMQ_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -1995,7 +1995,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_SNMP_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_SNMP_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -2024,7 +2024,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_SUA_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_SUA_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -2053,7 +2053,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_wmp_Network_sharing_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_wmp_Network_sharing_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -2082,7 +2082,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_GroupP_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_GroupP_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -2111,7 +2111,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_HyperV_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_HyperV_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -2140,7 +2140,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_RemoteFx_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_RemoteFx_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -2169,7 +2169,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_VMdriver_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_VMdriver_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -2198,7 +2198,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_Cluster_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_Cluster_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -2227,7 +2227,7 @@ Skip_uninstallpackages:
                 Do While js < x
                     js = js + 1
                     With Pack(js)
-                        Do While .Is_NFS_update And .Is_added_from_Ref
+                        Do While js <= x AndAlso .Is_NFS_update And .Is_added_from_Ref
                             Pack(js) = Pack(x)
                             x = x - 1
                             NumMissing = NumMissing - 1
@@ -2620,7 +2620,7 @@ No_Check_superseded_NOADD:
                 js = js + 1
                 With Pack(js)
                     ' The XXX rows are removed by the same last-slot swap, and a re-sort follows.
-                    Do While .StatusOfPack = "XXX"
+                    Do While js <= x AndAlso .StatusOfPack = "XXX"
                         Pack(js) = Pack(x)
                         x = x - 1
                     Loop
@@ -2726,7 +2726,7 @@ Naechster:
                         ElseIf .StatusOfPack = "REMOVELATER" Then
                             NumRemove = NumRemove + 1
                             RemIND(NumRemove) = x2
-                        ElseIf .StatusOfPack = "REMOVE/FORCE" Then
+                        ElseIf .StatusOfPack = "REMOVE/FORCED" Then
                             NumRemove = NumRemove + 1
                             RemIND(NumRemove) = x2
                         End If

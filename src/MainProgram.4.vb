@@ -111,8 +111,8 @@ Partial Module MainProgram
 
             ' The second line is looked at first. If it reads "Error: 740", up to four following
             ' lines are appended to ErrorText and the method returns below with that message.
-            While linenumber2 < ainput.Length And linenumber2 < 4
-                line = ainput(linenumber2 + 1)
+            While linenumber2 + 1 < ainput.Length And linenumber2 < 4
+                line = Replace(ainput(linenumber2 + 1), vbLf, "")
 
                 If Not (line = "Error: 740") And linenumber2 = 0 Then
                     Exit While
@@ -126,8 +126,8 @@ Partial Module MainProgram
                 errorfound = False
                 ErrorText = "Bad File Format" & Constants.vbCrLf
                 linenumber2 = 0
-                While linenumber2 < ainput.Length And linenumber2 < 4
-                    line = ainput(linenumber2 + 1)
+                While linenumber2 + 1 < ainput.Length And linenumber2 < 4
+                    line = Replace(ainput(linenumber2 + 1), vbLf, "")
 
                     If Mid(line, 1, 7) = "Error: " Then
                         errorfound = True
@@ -157,11 +157,11 @@ Partial Module MainProgram
             ' eofline2 is the 1-based file line, so line holds ainput(eofline2 - 1). The LF strip
             ' above acts on the element that will be read next. The first element never has a
             ' leading LF.
-            eof2 = linenumber2 > ainput.Length
+            eof2 = linenumber2 >= ainput.Length
             If eof2 = False Then
                 line = ainput(linenumber2)
                 linenumber2 += 1
-                If Microsoft.VisualBasic.Left(ainput(eofline2), 1) = vbLf Then
+                If eofline2 < ainput.Length AndAlso Microsoft.VisualBasic.Left(ainput(eofline2), 1) = vbLf Then
                     ' we read a CR instead of a LF at eof, remove following LF
 
                     ainput(eofline2) = Mid(ainput(eofline2), 2)
@@ -282,7 +282,7 @@ others:
 
 
         eofline2 = 12
-        eof2 = linenumber2 > ainput.Length
+        eof2 = linenumber2 >= ainput.Length
         Do Until eof2
             p = Pack0
             packidline2 = CStr(eofline2 + 1)
@@ -290,7 +290,7 @@ others:
             linenumber2 += 1
 
             ' Same LF cleanup as in the header loop, applied to the row that will be read next.
-            If Microsoft.VisualBasic.Left(ainput(linenumber2), 1) = vbLf Then
+            If linenumber2 < ainput.Length AndAlso Microsoft.VisualBasic.Left(ainput(linenumber2), 1) = vbLf Then
                 ' we read a CR instead of a LF at eof, remove following LF
 
                 ainput(linenumber2) = Mid(ainput(linenumber2), 2)
@@ -1276,7 +1276,7 @@ others:
             eofline2 += 1
             PackInput(DataLines) = p
 
-            eof2 = linenumber2 > ainput.Length
+            eof2 = linenumber2 >= ainput.Length
         Loop
         ' This is the only place ErrorText becomes empty. Every Exit Sub and GoTo cleanup leaves a
         ' message in it, so an empty ErrorText is the caller's sign of a complete parse.

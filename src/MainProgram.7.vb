@@ -69,11 +69,11 @@ Partial Module MainProgram
         Anz_Add_Links = 7
         '==========================================================================
 
-        For K = 0 To 1000
+        For K = 0 To UBound(Update_Link)
             ' Clears every slot before refilling. Most entries set only Nr and some set only x64
-            ' or x86, so values left over from earlier contents would otherwise survive. This
-            ' indexes 0 to 1000, so Update_Link needs at least 1001 slots, and the finished table
-            ' must stay within that.
+            ' or x86, so values left over from earlier contents would otherwise survive. A second
+            ' call finds the array cut to the table's size by the ReDim at the end, so only the
+            ' slots it holds are cleared.
             Update_Link(K).Nr = 0
             Update_Link(K).x86 = ""
             Update_Link(K).x64 = ""
