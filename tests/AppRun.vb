@@ -12,6 +12,7 @@ Public NotInheritable Class AppRun
     Public Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "uc-" & Guid.NewGuid().ToString("N"))
     Private proc As Process
+    Private pictures As Integer
 
     Public Sub New()
         Directory.CreateDirectory(Folder)
@@ -76,6 +77,12 @@ Public NotInheritable Class AppRun
         Threading.Thread.Sleep(400)
     End Sub
 
+    ''' <summary>Clicks at a point of a window, counted from its top left corner.</summary>
+    Public Sub ClickAt(id As String, x As Integer, y As Integer)
+        Xdotool("mousemove --window " & id & " " & x & " " & y & " click 1")
+        Threading.Thread.Sleep(600)
+    End Sub
+
     ''' <summary>Clicks into a text box, empties it and types the text (keys go where the pointer is).</summary>
     Public Sub TypeInto(pattern As String, text As String)
         Click(pattern)
@@ -96,7 +103,8 @@ Public NotInheritable Class AppRun
 
     ''' <summary>Takes a picture of one window, read back as a bitmap.</summary>
     Public Function Picture(id As String) As Drawing.Bitmap
-        Dim png As String = File("window-" & id & ".png")
+        pictures += 1
+        Dim png As String = File("window-" & pictures & ".png")
         Using p As Process = Process.Start(New ProcessStartInfo("import", "-window " & id & " """ & png & """") With {.UseShellExecute = False})
             p.WaitForExit()
         End Using

@@ -1,0 +1,92 @@
+''' <summary>Check Options 2 and Output Options (JOBS.md #8 and #9).</summary>
+Public Class DialogTests
+    Private Shared Sub ToOverview2(app As AppRun)
+        app.Click("^Yes$")
+        app.WaitFor("^Select Check Options 1$")
+        app.Click("^Continue$")
+        app.WaitFor("^Select Check Options 2$")
+    End Sub
+
+    <Fact>
+    Public Sub ShowTotalsSwitchesTheCountersAndBack()
+        Using app As New AppRun()
+            Save(app.File("packages.txt"), Table(Win7("amd64"), Kb("2479943", "amd64", "6.1.1.0", "Security Update")))
+            app.Start("packages.txt")
+            ToOverview2(app)
+            ' Check Options 1 stands beside it, with its counters.
+            Assert.True(app.Shows("^0   \+0   -0   IE8$"))
+            app.Click("^Show Totals$")
+            app.WaitFor("^Show Details$")
+            Assert.True(app.Shows("^0   IE8$"))
+            app.Click("^Show Details$")
+            app.WaitFor("^Show Totals$")
+            Assert.True(app.Shows("^0   \+0   -0   IE8$"))
+        End Using
+    End Sub
+
+    ''' <summary>The top of the first red (BAD) row in the summary list of the Output Options window.</summary>
+    Private Shared Function BadRowTop(app As AppRun, form As String) As Integer
+        ' The list stands at 355,162 (200 x 194) in the form, as the designer places it.
+        Using picture As Drawing.Bitmap = app.Picture(form)
+            For y As Integer = 162 To 355
+                Dim c As Drawing.Color = picture.GetPixel(365, y)
+                If c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60 Then Return y
+            Next
+        End Using
+        Return -1
+    End Function
+
+    ''' <summary>Whether most of the Copy-to folder box (34,280, 282 x 21 in the form) is red.</summary>
+    Private Shared Function CopyToBoxIsRed(app As AppRun, form As String) As Boolean
+        Dim red As Integer = 0
+        Using picture As Drawing.Bitmap = app.Picture(form)
+            For x As Integer = 36 To 313
+                For y As Integer = 283 To 298
+                    Dim c As Drawing.Color = picture.GetPixel(x, y)
+                    If c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60 Then red += 1
+                Next
+            Next
+        End Using
+        Return red > 278 * 16 / 2
+    End Function
+
+    <Fact>
+    Public Sub SummaryListSortsByColumnAndMissingCopyToFolderTurnsRed()
+        Using app As New AppRun()
+            Save(app.File("packages.txt"), Table(Win7("amd64"),
+                {"Package_1_for_KB2479943~31bf3856ad364e35~amd64~~6.1.1.0", "Installed", "Security Update", ""},
+                Kb("976902", "amd64", "6.1.1.17514"), Kb("954430", "amd64", "6.1.1.0"), Kb("2511455", "amd64", "6.1.1.0", "Security Update")))
+            Directory.CreateDirectory(app.File("up"))
+            app.Start("packages.txt /up-dir:" & app.File("up"))
+            ToOverview2(app)
+            app.Click("^Continue$")
+            app.WaitFor("^Overview 2$", 90)
+            app.Click("^Continue$")
+            Dim form As String = app.WaitFor("^Output Options$")
+
+            ' The list comes sorted by state, BAD third. A click on the BRITENIX-State header reverses
+            ' the order, a second one restores it.
+            Dim ascending As Integer = BadRowTop(app, form)
+            Assert.True(ascending > 0)
+            app.ClickAt(form, 390, 172)
+            Dim descending As Integer = BadRowTop(app, form)
+            Assert.True(descending > ascending, ascending & " then " & descending)
+            app.ClickAt(form, 390, 172)
+            Assert.Equal(ascending, BadRowTop(app, form))
+
+            app.Click("^Create Update.cmd$")
+            Assert.False(CopyToBoxIsRed(app, form))
+            app.TypeInto("^" & app.File("up") & "$", app.File("nowhere"))
+            Assert.True(CopyToBoxIsRed(app, form))
+            app.Click("^Continue$")
+            app.WaitFor("^Program End$", 90)
+            app.Click("^Exit$")
+            app.WaitFor("^Info Message$")
+            Assert.True(app.Shows("<Copy_Files_2_add.cmd>"))
+            ' Create Update.cmd was unchecked with the folder gone red.
+            Assert.False(app.Shows("<Update.cmd>"))
+            app.Click("^Exit$")
+            Assert.True(app.Ended())
+        End Using
+    End Sub
+End Class

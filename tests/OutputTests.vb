@@ -1,0 +1,115 @@
+''' <summary>What the program writes and shows at its end (JOBS.md #10, #12, #13, #15).</summary>
+Public Class OutputTests
+    Private Shared Sub ToOutputOptions(app As AppRun)
+        app.Click("^Yes$")
+        app.WaitFor("^Select Check Options 1$")
+        app.Click("^Continue$")
+        app.WaitFor("^Select Check Options 2$")
+        app.Click("^Continue$")
+        app.WaitFor("^Overview 2$", 90)
+        app.Click("^Continue$")
+        app.WaitFor("^Select Output Options$")
+    End Sub
+
+    Private Shared Sub ToTheEnd(app As AppRun)
+        app.Click("^Continue$")
+        app.WaitFor("^Program End$", 90)
+        app.Click("^Exit$")
+        app.WaitFor("^Info Message$")
+        app.Click("^Exit$")
+        Assert.True(app.Ended())
+    End Sub
+
+    <Fact>
+    Public Sub NotepadReportIsPaddedAndSkipsOkRows()
+        Using app As New AppRun()
+            ' Windows 7 Embedded x64, whose reference has the Embedded update 2539566.
+            Save(app.File("packages.txt"), Table(Win7("amd64"),
+                Win("WinEmb-FeaturePack-Package", "amd64", "6.1.7601.17514", "Feature Pack"),
+                Kb("976902", "amd64", "6.1.1.17514"),
+                Kb("2479943", "amd64", "6.1.1.0", "Security Update"),
+                Kb("2511455", "amd64", "6.1.1.0", "Security Update")))
+            app.Start("packages.txt")
+            ToOutputOptions(app)
+            app.Click("^Create output file for .Notepad$")
+            app.Click("^Skip .OK. packages in output file$")
+            ToTheEnd(app)
+
+            Dim report() As String = File.ReadAllLines(app.File("packages_OUT.TXT"))
+            Dim header As String = report(0)
+            Dim type As Integer = header.IndexOf("[BRITENIX-Type]"), state As Integer = header.IndexOf("[BRITENIX-State]")
+            Dim remarks As Integer = header.IndexOf("[BRITENIX-StateRemarks]")
+            Dim states As New Dictionary(Of String, String)
+            For Each line As String In report
+                Assert.Equal(header.Length, line.Length)
+                Assert.DoesNotContain("""", line)
+                Assert.DoesNotContain(vbTab, line)
+                Dim kb As String = line.Substring(0, line.IndexOf(" "c))
+                states(kb) = line.Substring(state, remarks - state).Trim()
+                If kb = "2539566" Then Assert.Equal("Embedded", line.Substring(type, state - type).Trim())
+            Next
+            Assert.Equal("REMOVE/ADD", states("2511455"))
+            Assert.Equal("ADD", states("2539566"))
+            Assert.False(states.ContainsKey("2479943"))
+            Assert.False(states.ContainsKey("976902"))
+            Assert.Equal("notepad packages_OUT.TXT", File.ReadAllText(app.File("viewer.log")).Trim())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CopierDownloadsMissingX86Updates()
+        Using app As New AppRun()
+            Save(app.File("packages.txt"), Table(Win7("x86"),
+                Kb("976902", "x86", "6.1.1.17514"),
+                Kb("2479943", "x86", "6.1.1.0", "Security Update")))
+            app.Start("packages.txt")
+            ToOutputOptions(app)
+            ToTheEnd(app)
+
+            Dim copier As String = File.ReadAllText(app.File("Copy_Files_2_add.cmd"))
+            Assert.Contains("wget --ignore-case -nd -P %Work_Folder%\Normal\ ""http://hotfixes.example/Windows.7/hotfixes/x86/Windows6.1-KB2506014-x86.msu""", copier)
+            ' 2670667 has a link folder of its own for x86 clients.
+            Assert.Contains("""http://britenix-mirror.example/hotfix/x86/Client/Windows6.1-KB2670667-x86.msu""", copier)
+            Assert.DoesNotContain("x64", copier)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RtmPackageEndsWithTheCleanupWarning()
+        Using app As New AppRun()
+            Save(app.File("packages.txt"), Table(Win7("amd64"),
+                Kb("976902", "amd64", "6.1.1.17514"),
+                Win("Foundation-Package", "amd64", "6.1.7600.16385", "Foundation", state:="Superseded")))
+            app.Start("packages.txt")
+            ToOutputOptions(app)
+            app.Click("^Continue$")
+            app.WaitFor("^Program End$", 90)
+            app.Click("^Exit$")
+            app.WaitFor("^!! WARNING !!$")
+            Assert.True(app.Shows("DISM.exe /online /Cleanup-Image /spsuperseded /hidesp"))
+            app.Click("^Exit$")
+            Assert.True(app.Ended())
+            Assert.False(File.Exists(app.File("Remove_OLD.cmd")))
+            Assert.False(File.Exists(app.File("Copy_Files_2_add.cmd")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UpdaterScriptPointsAtTheCopyToFolder()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "uc-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Try
+            MainProgram.getout.Copy_to_Dir.Text = folder
+            MainProgram.create_updater_cmd("Normal")
+            Dim script As String = File.ReadAllText(Path.Combine(folder, "update_Normal.cmd"))
+            Assert.Contains("set Work_Folder=" & folder & vbLf, script)
+            Assert.DoesNotContain("WORK_FOLDER", script)
+            Assert.Contains("""%Work_Folder%\Normal\*.msu""", script)
+            Assert.Contains("""%Work_Folder%\Normal\*.cab""", script)
+            Assert.Contains("Normal updates are installed", script)
+            Assert.True(Directory.Exists(Path.Combine(folder, "Normal")))
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+End Class
