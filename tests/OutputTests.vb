@@ -68,7 +68,8 @@ Public Class OutputTests
 
             Dim copier As String = File.ReadAllText(app.File("Copy_Files_2_add.cmd"))
             Assert.Contains("wget --ignore-case -nd -P %Work_Folder%\Normal\ ""http://hotfixes.example/Windows.7/hotfixes/x86/Windows6.1-KB2506014-x86.msu""", copier)
-            ' 2670667 has a link folder of its own for x86 clients.
+            ' 2670667 has a link folder of its own for x86 clients. It also stands just before the last
+            ' package, its LDR twin, which the forced-LDR step takes out (no LDR package is installed).
             Assert.Contains("""http://britenix-mirror.example/hotfix/x86/Client/Windows6.1-KB2670667-x86.msu""", copier)
             Assert.DoesNotContain("x64", copier)
         End Using
