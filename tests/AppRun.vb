@@ -113,6 +113,28 @@ Public NotInheritable Class AppRun
         End Using
     End Function
 
+    ''' <summary>Answers the notice and the check options with Yes and Continue, up to Output Options.</summary>
+    Public Sub ContinueToOutputOptions()
+        Click("^Yes$")
+        WaitFor("^Select Check Options 1$")
+        Click("^Continue$")
+        WaitFor("^Select Check Options 2$")
+        Click("^Continue$")
+        WaitFor("^Overview 2$", 90)
+        Click("^Continue$")
+        WaitFor("^Select Output Options$")
+    End Sub
+
+    ''' <summary>From Output Options: Continue, Exit at "Program End" and Exit at the Info dialog.</summary>
+    Public Sub ContinueToTheEnd()
+        Click("^Continue$")
+        WaitFor("^Program End$", 90)
+        Click("^Exit$")
+        WaitFor("^Info Message$")
+        Click("^Exit$")
+        Assert.True(Ended())
+    End Sub
+
     Public Function Ended(Optional seconds As Integer = 30) As Boolean
         Return proc.WaitForExit(seconds * 1000)
     End Function

@@ -1,26 +1,23 @@
 ''' <summary>Check Options 2 and Output Options (JOBS.md #8 and #9).</summary>
 Public Class DialogTests
-    Private Shared Sub ToOverview2(app As AppRun)
-        app.Click("^Yes$")
-        app.WaitFor("^Select Check Options 1$")
-        app.Click("^Continue$")
-        app.WaitFor("^Select Check Options 2$")
-    End Sub
-
     <Fact>
     Public Sub ShowTotalsSwitchesTheCountersAndBack()
         Using app As New AppRun()
-            Save(app.File("packages.txt"), Table(Win7("amd64"), Kb("2479943", "amd64", "6.1.1.0", "Security Update")))
+            ' 2475792 is an IE8 update.
+            Save(app.File("packages.txt"), Table(Win7("amd64"), Kb("2475792", "amd64", "6.1.1.0", "Security Update")))
             app.Start("packages.txt")
-            ToOverview2(app)
+            app.Click("^Yes$")
+            app.WaitFor("^Select Check Options 1$")
+            app.Click("^Continue$")
+            app.WaitFor("^Select Check Options 2$")
             ' Check Options 1 stands beside it, with its counters.
-            Assert.True(app.Shows("^0   \+0   -0   IE8$"))
+            Assert.True(app.Shows("^1   \+0   -0   IE8$"))
             app.Click("^Show Totals$")
             app.WaitFor("^Show Details$")
-            Assert.True(app.Shows("^0   IE8$"))
+            Assert.True(app.Shows("^1   IE8$"))
             app.Click("^Show Details$")
             app.WaitFor("^Show Totals$")
-            Assert.True(app.Shows("^0   \+0   -0   IE8$"))
+            Assert.True(app.Shows("^1   \+0   -0   IE8$"))
         End Using
     End Sub
 
@@ -58,10 +55,7 @@ Public Class DialogTests
                 Kb("976902", "amd64", "6.1.1.17514"), Kb("954430", "amd64", "6.1.1.0"), Kb("2511455", "amd64", "6.1.1.0", "Security Update")))
             Directory.CreateDirectory(app.File("up"))
             app.Start("packages.txt /up-dir:" & app.File("up"))
-            ToOverview2(app)
-            app.Click("^Continue$")
-            app.WaitFor("^Overview 2$", 90)
-            app.Click("^Continue$")
+            app.ContinueToOutputOptions()
             Dim form As String = app.WaitFor("^Output Options$")
 
             ' The list comes sorted by state, BAD third. A click on the BRITENIX-State header reverses

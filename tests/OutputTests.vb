@@ -1,25 +1,5 @@
 ''' <summary>What the program writes and shows at its end (JOBS.md #10, #12, #13, #15).</summary>
 Public Class OutputTests
-    Private Shared Sub ToOutputOptions(app As AppRun)
-        app.Click("^Yes$")
-        app.WaitFor("^Select Check Options 1$")
-        app.Click("^Continue$")
-        app.WaitFor("^Select Check Options 2$")
-        app.Click("^Continue$")
-        app.WaitFor("^Overview 2$", 90)
-        app.Click("^Continue$")
-        app.WaitFor("^Select Output Options$")
-    End Sub
-
-    Private Shared Sub ToTheEnd(app As AppRun)
-        app.Click("^Continue$")
-        app.WaitFor("^Program End$", 90)
-        app.Click("^Exit$")
-        app.WaitFor("^Info Message$")
-        app.Click("^Exit$")
-        Assert.True(app.Ended())
-    End Sub
-
     <Fact>
     Public Sub NotepadReportIsPaddedAndSkipsOkRows()
         Using app As New AppRun()
@@ -30,10 +10,10 @@ Public Class OutputTests
                 Kb("2479943", "amd64", "6.1.1.0", "Security Update"),
                 Kb("2511455", "amd64", "6.1.1.0", "Security Update")))
             app.Start("packages.txt")
-            ToOutputOptions(app)
+            app.ContinueToOutputOptions()
             app.Click("^Create output file for .Notepad$")
             app.Click("^Skip .OK. packages in output file$")
-            ToTheEnd(app)
+            app.ContinueToTheEnd()
 
             Dim report() As String = File.ReadAllLines(app.File("packages_OUT.TXT"))
             Dim header As String = report(0)
@@ -63,8 +43,8 @@ Public Class OutputTests
                 Kb("976902", "x86", "6.1.1.17514"),
                 Kb("2479943", "x86", "6.1.1.0", "Security Update")))
             app.Start("packages.txt")
-            ToOutputOptions(app)
-            ToTheEnd(app)
+            app.ContinueToOutputOptions()
+            app.ContinueToTheEnd()
 
             Dim copier As String = File.ReadAllText(app.File("Copy_Files_2_add.cmd"))
             Assert.Contains("wget --ignore-case -nd -P %Work_Folder%\Normal\ ""http://hotfixes.example/Windows.7/hotfixes/x86/Windows6.1-KB2506014-x86.msu""", copier)
@@ -82,7 +62,7 @@ Public Class OutputTests
                 Kb("976902", "amd64", "6.1.1.17514"),
                 Win("Foundation-Package", "amd64", "6.1.7600.16385", "Foundation", state:="Superseded")))
             app.Start("packages.txt")
-            ToOutputOptions(app)
+            app.ContinueToOutputOptions()
             app.Click("^Continue$")
             app.WaitFor("^Program End$", 90)
             app.Click("^Exit$")

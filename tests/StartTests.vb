@@ -40,14 +40,7 @@ Public Class StartTests
             ' The program's message box (its text is drawn, not a window of its own) comes first.
             app.WaitFor("^UpdateChecker$")
             app.Click("^OK$")
-            app.Click("^Yes$")
-            app.WaitFor("^Select Check Options 1$")
-            app.Click("^Continue$")
-            app.WaitFor("^Select Check Options 2$")
-            app.Click("^Continue$")
-            app.WaitFor("^Overview 2$", 90)
-            app.Click("^Continue$")
-            app.WaitFor("^Select Output Options$")
+            app.ContinueToOutputOptions()
             ' The trailing "\" is cut from the repository folder; the missing folder is kept.
             Assert.True(app.Shows("^" & repo & "$"))
             Assert.True(app.Shows("^" & missing & "$"))
