@@ -72,9 +72,8 @@ Public NotInheritable Class AppRun
         Return Find(pattern, 2) IsNot Nothing
     End Function
 
-    Public Sub Click(pattern As String, Optional x As Integer = 6, Optional y As Integer = 6)
-        Xdotool("mousemove --window " & WaitFor(pattern) & " " & x & " " & y & " click 1")
-        Threading.Thread.Sleep(400)
+    Public Sub Click(pattern As String)
+        ClickAt(WaitFor(pattern), 6, 6)
     End Sub
 
     ''' <summary>Clicks at a point of a window, counted from its top left corner.</summary>
@@ -96,10 +95,6 @@ Public NotInheritable Class AppRun
         Xdotool("key " & keys)
         Threading.Thread.Sleep(400)
     End Sub
-
-    Public Function Name(id As String) As String
-        Return Xdotool("getwindowname " & id).TrimEnd(ControlChars.Lf)
-    End Function
 
     ''' <summary>Takes a picture of one window, read back as a bitmap.</summary>
     Public Function Picture(id As String) As Drawing.Bitmap
