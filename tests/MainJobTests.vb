@@ -58,7 +58,7 @@ Public Class MainJobTests
             Assert.Equal("ADD", State(report, "2506014", "2506014"))
             ' The installed LDR package, with forced LDR packages turned off.
             Assert.Equal("REMOVE/FORCED", State(report, "2552343", "BF_2552343"))
-            ' The last reference package, an LDR one, is dropped; the one before it stays.
+            ' Forced LDR packages off: the reference's LDR twin of 2670667 is dropped, 2670667 stays.
             Assert.Equal("ADD", State(report, "2670667", "2670667"))
             Assert.Equal("(missing)", State(report, "2670667", "BF_2670667"))
             ' Superseded in the reference, with "Don't ignore any" checked.
