@@ -27,5 +27,5 @@ export MONO_IOMAP=all windir=$stubs/windir LD_LIBRARY_PATH=$stubs/bin${LD_LIBRAR
 if [ -n "$DISPLAY" ]; then
     exec mono "$exe" "$@"
 else
-    exec xvfb-run -a mono "$exe" "$@"
+    exec xvfb-run -a -s "-screen 0 1280x1024x24" mono "$exe" "$@"
 fi
