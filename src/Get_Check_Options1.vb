@@ -344,6 +344,7 @@ Public Class Get_Check_Options1
             Check_for_MediaServer.Checked = True
             Check_for_MediaServer.Enabled = False
             MediaServer_TEXT.Text = "found"
+            ToolTip1.SetToolTip(Check_for_MediaServer, "Media Server found!" & vbCrLf & "You cannot uncheck this box!")
         Else
             MediaServer_TEXT.ForeColor = Color.Red
             Check_for_MediaServer.Checked = False
@@ -873,10 +874,9 @@ Public Class Get_Check_Options1
 
         SystemReadiness_change_possible = True
 
-        ' Type 2 is the only value that blocks forcing these two.
-        ' Set_Standard_Values_Other_Additions also locks them on embedded systems through its own
-        ' test.
-        If FoundationTypeInp = 2 Then
+        ' Type 2 and embedded systems block forcing these two, as Set_Standard_Values_Other_Additions
+        ' locks them there.
+        If FoundationTypeInp = 2 Or Foundation_is_Embedded = True Then
             Fmapi_change_possible = False  ' if FoundationTypeInp is unspecified - disable possibility to check missing Fmapi updates
             WindowsActivation_change_possible = False ' if FoundationTypeInp is unspecified - disable possibility to check missing WindowsActivation updates
         Else
@@ -915,7 +915,7 @@ Public Class Get_Check_Options1
                 VPC_change_possible = False
 
                 WIF_change_possible = False
-                WUA_change_possible = True
+                WUA_change_possible = False
 
             Case 1   ' 1 = Unspecified Server 64-Bit
 

@@ -147,7 +147,7 @@ Public Class Get_Check_Options2
             ' lines then reset Enabled, so they must stay after this one.
             CheckBox_superseded.Checked = Check_for_superseded
             Check_GDR_LDR.Enabled = Check_for_superseded
-            If Not CheckBox_superseded.Enabled Or Not CheckBox_BF.Enabled Then
+            If Not CheckBox_superseded.Enabled Or Not CheckBox_BF.Checked Then
                 Check_GDR_LDR.Enabled = False
             End If
 
@@ -302,7 +302,8 @@ Public Class Get_Check_Options2
     ''' </summary>
     Private Sub USE_HyperV_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles USE_HyperV.CheckedChanged
         Set_Tooltip_text("Hyper-V", HyperV_NUM, USE_HyperV.Checked, USE_HyperV)
-        If USE_HyperV.Checked = True Then
+        ' remoteFX stays locked where Load blocked it (any foundation but type 1).
+        If USE_HyperV.Checked = True And FoundationTypeInp = 1 Then
             USE_remoteFX.Enabled = True
             USE_remoteFX.Checked = Old_remoteFX_Checked
         Else

@@ -67,7 +67,7 @@ Public Class Get_Output_Options
                 OpenFile.Checked = False
                 Create_Outputfile_Excel.Enabled = True
                 Create_Outputfile_Excel.Checked = False
-                Create_Outputfile_Notepad.Checked = False
+                Create_Outputfile_Notepad.Checked = True
                 Program_to_Open_with_Icon.Image = My.Resources.Resources.Notepad
             Else
                 Program_to_Open_with_Icon.Image = My.Resources.Resources.Excel
@@ -147,6 +147,7 @@ Public Class Get_Output_Options
     Private Sub Browse_Copy_to_Dir_Click(sender As System.Object, e As System.EventArgs) Handles Browse_Copy_to_Dir.Click
         Dim FolderBrowserDialog1 = New FolderBrowserDialog
         Dim dir_select As String
+        Dim updater_checked As Boolean = Create_Updater.Checked
         With FolderBrowserDialog1
             .ShowNewFolderButton = True
             If My.Computer.FileSystem.DirectoryExists(Copy_to_Dir.Text) Then
@@ -162,11 +163,12 @@ Public Class Get_Output_Options
                 End If
             End If
         End With
-        ' Same re-fire as in the repository browser: it refreshes the folder check and may uncheck
-        ' Create_Updater.
+        ' Same re-fire as in the repository browser: it refreshes the folder check. The empty text
+        ' unchecks Create_Updater, so a folder that exists gets the user's choice back.
         dir_select = Copy_to_Dir.Text
         Copy_to_Dir.Text = ""
         Copy_to_Dir.Text = dir_select
+        If My.Computer.FileSystem.DirectoryExists(dir_select) Then Create_Updater.Checked = updater_checked
 
     End Sub
 

@@ -96,8 +96,8 @@ End Structure
 Partial Module MainProgram
 
     ''' <summary>
-    ''' Unpacks a gzip byte array into its text lines. Only 2001 lines fit in tempText, and a longer
-    ''' list throws IndexOutOfRangeException.
+    ''' Unpacks a gzip byte array into its text lines. tempText starts with 2001 lines and grows for
+    ''' a longer list.
     ''' </summary>
     Public Function Decrompress_Ref(ByRef Reference_file() As Byte) As String()
         Dim tempText(2000) As String
@@ -116,6 +116,7 @@ Partial Module MainProgram
         zeile = -1
         Do Until PakSR.EndOfStream
             zeile += 1
+            If zeile > UBound(tempText) Then ReDim Preserve tempText(2 * zeile)
             tempText(zeile) = PakSR.ReadLine
         Loop
 

@@ -429,7 +429,8 @@ Geht_weiter:
             Do
                 Try
                     ' The report file is opened before the comparison starts. On error 57, Retry
-                    ' tries again and Cancel ends the program at once.
+                    ' tries again and Cancel ends the program at once. Any other error ends in
+                    ' the error dialog below.
                     w = My.Computer.FileSystem.OpenTextFileWriter(Out_File, False, ascii)
                     Exit Do
                 Catch ex As Exception
@@ -440,7 +441,7 @@ Geht_weiter:
                         End If
                         End
                     End If
-                    Exit Do
+                    Throw
                 End Try
             Loop
 
@@ -3049,7 +3050,7 @@ Naechster:
                         End If
                         End
                     End If
-                    Exit Do
+                    Throw
                 End Try
             Loop
 
@@ -3122,6 +3123,7 @@ SeitenEnde4:
                         End If
                         End
                     End If
+                    Throw
                 End Try
                 ' Lowering NumAdd here limits the link lookup, the copy list and the download list
                 ' to the first 75 entries of AddIND.
@@ -3134,11 +3136,11 @@ SeitenEnde4:
                 For x2 = 1 To NumAdd
                     For u = 1 To AnzUpdateLinks
                         ' Update_Link is in ascending Nr order. The scan stops at the first link
-                        ' whose Nr is not below the package's KB, and a cab flag on that link
-                        ' changes the file name from .msu to .cab. Math.Abs is needed because BAD
-                        ' packages carry a negated KB.
+                        ' whose Nr is not below the package's KB, and a cab flag on the package's
+                        ' own link changes the file name from .msu to .cab. Math.Abs is needed
+                        ' because BAD packages carry a negated KB.
                         If Update_Link(u).Nr = Math.Abs(Pack(AddIND(x2)).KB) Or Update_Link(u).Nr > Math.Abs(Pack(AddIND(x2)).KB) Then
-                            If Update_Link(u).cab Then
+                            If Update_Link(u).cab And Update_Link(u).Nr = Math.Abs(Pack(AddIND(x2)).KB) Then
                                 Pack(AddIND(x2)).filename = Pack(AddIND(x2)).filename.Replace(".msu", ".cab")
                             End If
                             Exit For
@@ -3193,8 +3195,9 @@ SeitenEnde4:
                     For k = 0 To 9
                         If x2 + k <= NumAdd Then
                             ' The file name is padded to 45 characters so the target column lines
-                            ' up. LDR packages go to the LDR folder and all others go to Normal.
-                            w.Write("xcopy ""%Repo_Path%\" & Pack(AddIND(x2 + k)).filename & """" & Space(45 - Pack(AddIND(x2 + k)).filename.Length) & " ""%Work_Folder%")
+                            ' up; a longer name gets no padding. LDR packages go to the LDR folder
+                            ' and all others go to Normal.
+                            w.Write("xcopy ""%Repo_Path%\" & Pack(AddIND(x2 + k)).filename & """" & Space(Math.Max(0, 45 - Pack(AddIND(x2 + k)).filename.Length)) & " ""%Work_Folder%")
                             If Pack(AddIND(x2 + k)).LDR_Pack Then
                                 w.WriteLine("\LDR""    /y >nul")
                             Else
@@ -3326,11 +3329,11 @@ Naechster_Link:
                                         ' A file already present in the other folder is copied
                                         ' instead of fetched again.
                                         w.WriteLine("      if exist ""%Work_Folder%\Normal\" & .filename & """    (")
-                                        w.WriteLine("          xcopy ""%Work_Folder%\Normal\" & .filename & """ %Work_Folder%\LDR /y >nul")
+                                        w.WriteLine("          xcopy ""%Work_Folder%\Normal\" & .filename & """ ""%Work_Folder%\LDR"" /y >nul")
                                         w.WriteLine("      ) ELSE (")
                                         ' -nd stops wget from creating host folders, and -P saves
                                         ' the file straight into the target folder.
-                                        w.WriteLine("          wget --ignore-case -nd -P %Work_Folder%\LDR\    " & .Down_load_path)
+                                        w.WriteLine("          wget --ignore-case -nd -P ""%Work_Folder%\LDR""    " & .Down_load_path)
                                         w.WriteLine("      )")
                                         w.WriteLine(")")
                                     Else
@@ -3340,9 +3343,9 @@ Naechster_Link:
                                         w.WriteLine("      echo    Downloading     update:!filenum! of %filesmissing%")
                                         w.WriteLine("      echo **************")
                                         w.WriteLine("      if exist ""%Work_Folder%\LDR\" & .filename & """    (")
-                                        w.WriteLine("          xcopy ""%Work_Folder%\LDR\" & .filename & """ %Work_Folder%\Normal /y >nul")
+                                        w.WriteLine("          xcopy ""%Work_Folder%\LDR\" & .filename & """ ""%Work_Folder%\Normal"" /y >nul")
                                         w.WriteLine("      ) ELSE (")
-                                        w.WriteLine("          wget --ignore-case -nd -P %Work_Folder%\Normal\ " & .Down_load_path)
+                                        w.WriteLine("          wget --ignore-case -nd -P ""%Work_Folder%\Normal"" " & .Down_load_path)
                                         w.WriteLine("      )")
                                         w.WriteLine(")")
                                     End If
@@ -3419,7 +3422,7 @@ Naechster_Link:
                         End If
                         End
                     End If
-                    Exit Do
+                    Throw
                 End Try
             Loop
             w.WriteLine("@echo off")

@@ -4,7 +4,7 @@ Partial Module MainProgram
     Public Function test_if_all_newest_updates_are_installed(ByRef Pack() As Package, DataLines As Long, New_updates As String, ByRef Not_updated As String) As Integer
         Dim fnr As Integer
         Dim pos As Integer
-        Dim updatesarr(20) As Long
+        Dim updatesarr(Split(New_updates, ",").Length) As Long
         Dim temp As String
 
         temp = New_updates
@@ -112,6 +112,8 @@ Partial Module MainProgram
                         End
                     End If
                 End If
+                ' Any other error goes to the caller, which shows it.
+                Throw
             End Try
             Exit Do
         Loop

@@ -82,9 +82,8 @@ Partial Module MainProgram
         ' Exact comparison, including the trailing space. For "ReferenceFile " no file is read,
         ' and ainput must already hold the split lines, in the same CR-split form.
         If FileType <> "ReferenceFile " Then
-            ' Opened in binary only to look at the first bytes. ReadWrite access means a file that
-            ' cannot be opened for writing fails here even though it is only read.
-            FileOpen(1, FileIn, OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.LockWrite)
+            ' Opened in binary only to look at the first bytes, for reading alone.
+            FileOpen(1, FileIn, OpenMode.Binary, OpenAccess.Read, OpenShare.LockWrite)
             linenumber2 = 0
             If Not EOF(1) Then
 
@@ -399,7 +398,7 @@ others:
                             p.KB = CLng(KB)
                         Else
                             If IsLDR_Pack = True Then
-                                p.Name = "BF_" & p.KB
+                                p.Name = "BF_" & KB
                             End If
                             p.KB = CLng(-CDbl(KB))
                             ' A failed package in state "Not Present" gets BAD/IGNORE and the
@@ -1154,7 +1153,7 @@ others:
                                     p.KB = CLng(-CDbl(Mid$(p.Name, InStrRev(p.Name, "_") + 3)))
                                 End If
 
-                                p.StatusInfoOfPack = "A Problem has occurred during the installation of this " & p.ReleaseType & ". You must remove " & Mid$(p.Name, InStrRev(p.Name, "_") + 3) & " and then try to add it again!"
+                                p.StatusInfoOfPack = "A Problem has occurred during the installation of this " & p.ReleaseType & ". You must remove " & -p.KB & " and then try to add it again!"
                             Else
                                 ' Feature-pack rows whose names start with "WinEmb-" set the
                                 ' embedded foundation type unconditionally.
@@ -1190,7 +1189,7 @@ others:
                 End If
                 p.filename = p.filename & "-" & p.Plattform
                 If p.Language <> "" Then
-                    p.filename = p.filename & "-" & p.Language & "-.msu"
+                    p.filename = p.filename & "-" & p.Language & ".msu"
                 Else
                     p.filename = p.filename & ".msu"
                 End If

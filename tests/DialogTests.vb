@@ -84,3 +84,73 @@ Public Class DialogTests
         End Using
     End Sub
 End Class
+
+''' <summary>The rules that lock the option boxes, on the dialogs themselves (JOBS.md #7 to #9).</summary>
+Public Class OptionBoxRuleTests
+    <Fact>
+    Public Sub MasterBoxesLeaveTheBoxesLockedAsNotApplicableUnchecked()
+        Try
+            ' Server Core: WUA cannot be installed.
+            MainProgram.FoundationTypeInp = 2
+            Using form As New Get_Check_Options1()
+                form.Show()
+                Assert.False(form.Check_for_WUA.Enabled)
+                form.Do_not_ignore_any.Checked = True
+                Assert.False(form.Check_for_WUA.Checked)
+                Assert.True(form.Check_for_ServerAddition.Checked)
+            End Using
+            ' Embedded: Fmapi and Windows Activation don't apply.
+            MainProgram.FoundationTypeInp = 6
+            MainProgram.Foundation_is_Embedded = True
+            Using form As New Get_Check_Options1()
+                form.Show()
+                form.Check_for_Other_Addition.Checked = True
+                Assert.False(form.Check_for_Fmapi.Checked)
+                Assert.False(form.Check_for_WindowsActivation.Checked)
+                Assert.True(form.Check_for_SystemReadiness.Checked)
+            End Using
+        Finally
+            MainProgram.FoundationTypeInp = 0
+            MainProgram.Foundation_is_Embedded = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GdrLdrAndRemoteFxStayLockedWhileTheirGatesAreOff()
+        Try
+            ' Server 2008 R2 Core: Hyper-V applies, remoteFX doesn't.
+            MainProgram.FoundationTypeInp = 2
+            MainProgram.Check_for_superseded = True
+            Using form As New Get_Check_Options2()
+                ' Main unchecks the forced LDR box before the dialog first shows when no LDR package is counted.
+                form.CheckBox_BF.Checked = False
+                form.Show()
+                Assert.False(form.Check_GDR_LDR.Enabled)
+                Assert.False(form.USE_remoteFX.Enabled)
+                form.USE_HyperV.Checked = False
+                form.USE_HyperV.Checked = True
+                Assert.False(form.USE_remoteFX.Enabled)
+            End Using
+        Finally
+            MainProgram.FoundationTypeInp = 0
+            MainProgram.getop1.Hide()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WithoutExcelTheNotepadFormatIsChosen()
+        Try
+            MainProgram.Open_in_Excel_possible = False
+            MainProgram.Open_in_Notepad_possible = True
+            Using form As New Get_Output_Options()
+                form.Show()
+                Assert.True(form.Create_Outputfile_Notepad.Checked)
+                Assert.False(form.Create_Outputfile_Excel.Checked)
+                Assert.Contains("Notepad", form.OpenFile.Text)
+                Assert.True(form.OpenFile.Enabled)
+            End Using
+        Finally
+            MainProgram.Open_in_Notepad_possible = False
+        End Try
+    End Sub
+End Class

@@ -42,6 +42,10 @@ Public Class MainJobTests
             app.Click("^Continue$")
             app.WaitFor("^Select Output Options$")
             app.Click("^Create Update.cmd$")
+            ' Browsing for the Copy-to folder and keeping it (OK) leaves Create Update.cmd checked.
+            app.ClickAt(app.WaitFor("^Output Options$"), 332, 289)
+            app.WaitFor("^Browse For Folder$")
+            app.Click("^OK$")
             app.Click("^Continue$")
             app.WaitFor("^Program End$", 90)
             app.Click("^Exit$")

@@ -47,7 +47,7 @@ Public Class OutputTests
             app.ContinueToTheEnd()
 
             Dim copier As String = File.ReadAllText(app.File("Copy_Files_2_add.cmd"))
-            Assert.Contains("wget --ignore-case -nd -P %Work_Folder%\Normal\ ""http://hotfixes.example/Windows.7/hotfixes/x86/Windows6.1-KB2506014-x86.msu""", copier)
+            Assert.Contains("wget --ignore-case -nd -P ""%Work_Folder%\Normal"" ""http://hotfixes.example/Windows.7/hotfixes/x86/Windows6.1-KB2506014-x86.msu""", copier)
             ' 2670667 has a link folder of its own for x86 clients. It also stands just before the last
             ' package, its LDR twin, which the forced-LDR step takes out (no LDR package is installed).
             Assert.Contains("""http://britenix-mirror.example/hotfix/x86/Client/Windows6.1-KB2670667-x86.msu""", copier)
@@ -76,6 +76,21 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub UnwritableReportEndsInTheErrorDialogBeforeTheOptions()
+        Using app As New AppRun()
+            Save(app.File("packages.txt"), Table(Win7("amd64"), Kb("976902", "amd64", "6.1.1.17514")))
+            ' A folder where the report would go: it can't be opened for writing.
+            Directory.CreateDirectory(app.File("packages_OUT.TXT"))
+            app.Start("packages.txt")
+            app.Click("^Yes$")
+            app.WaitFor("packages_OUT.TXT' is denied")
+            Assert.False(app.Shows("^Select Check Options 1$"))
+            app.Click("^Exit$")
+            Assert.True(app.Ended())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UpdaterScriptPointsAtTheCopyToFolder()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "uc-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
@@ -89,6 +104,9 @@ Public Class OutputTests
             Assert.Contains("""%Work_Folder%\Normal\*.cab""", script)
             Assert.Contains("Normal updates are installed", script)
             Assert.True(Directory.Exists(Path.Combine(folder, "Normal")))
+            ' A script that cannot be opened fails with its own error, not a later one.
+            Directory.CreateDirectory(Path.Combine(folder, "update_LDR.cmd"))
+            Assert.Throws(Of UnauthorizedAccessException)(Sub() MainProgram.create_updater_cmd("LDR"))
         Finally
             Directory.Delete(folder, True)
         End Try

@@ -45,6 +45,19 @@ Public Class RuleTests
         Assert.Equal(0, MainProgram.test_if_all_newest_updates_are_installed(packs, 2, "111, 222", missing))
         Assert.Equal("222", missing)
         Assert.Equal(-1, MainProgram.test_if_all_newest_updates_are_installed(packs, 2, "222, 333", missing))
+        Dim many As String = "111" & String.Concat(Enumerable.Repeat(", 333", 24))
+        Assert.Equal(0, MainProgram.test_if_all_newest_updates_are_installed(packs, 2, many, missing))
+        Assert.Equal(24, missing.Split(","c).Length)
+    End Sub
+
+    <Fact>
+    Public Sub CompressedReferenceListsOfAnyLengthUnpack()
+        Dim lines() As String = Enumerable.Range(1, 2500).Select(Function(i) "line " & i).ToArray()
+        Dim packed As New MemoryStream()
+        Using writer As New StreamWriter(New Compression.GZipStream(packed, Compression.CompressionMode.Compress))
+            writer.Write(String.Join(vbLf, lines))
+        End Using
+        Assert.Equal(lines, MainProgram.Decrompress_Ref(packed.ToArray()))
     End Sub
 
     <Fact>
