@@ -53,6 +53,16 @@ Public Class OutputTests
             Assert.Contains("""http://britenix-mirror.example/hotfix/x86/Client/Windows6.1-KB2670667-x86.msu""", copier)
             Assert.DoesNotContain("x64", copier)
         End Using
+        ' A failed language update (BAD) whose file name is longer than the copier's column.
+        Using app As New AppRun()
+            Save(app.File("packages.txt"), Table(Win7("amd64"), Kb("976902", "amd64", "6.1.1.17514"),
+                {"Package_for_KB2479943x~31bf3856ad364e35~amd64~sr-Latn-CS~6.1.12345.0", "Installed", "Update", ""}))
+            app.Start("packages.txt")
+            app.ContinueToOutputOptions()
+            app.ContinueToTheEnd()
+            Assert.Contains("xcopy ""%Repo_Path%\Windows6.1-KB2479943-v12345-x64-sr-Latn-CS.msu"" ""%Work_Folder%\Normal"" /y",
+                File.ReadAllText(app.File("Copy_Files_2_add.cmd")))
+        End Using
     End Sub
 
     <Fact>
