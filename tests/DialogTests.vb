@@ -112,6 +112,8 @@ Public Class OptionBoxRuleTests
         Finally
             MainProgram.FoundationTypeInp = 0
             MainProgram.Foundation_is_Embedded = False
+            ' The closed windows leave the display only as their messages are handled.
+            System.Windows.Forms.Application.DoEvents()
         End Try
     End Sub
 
@@ -134,6 +136,7 @@ Public Class OptionBoxRuleTests
         Finally
             MainProgram.FoundationTypeInp = 0
             MainProgram.getop1.Hide()
+            System.Windows.Forms.Application.DoEvents()
         End Try
     End Sub
 
@@ -151,6 +154,7 @@ Public Class OptionBoxRuleTests
             End Using
         Finally
             MainProgram.Open_in_Notepad_possible = False
+            System.Windows.Forms.Application.DoEvents()
         End Try
     End Sub
 End Class
