@@ -450,7 +450,7 @@ Public Class Get_Check_Options1
         Else
             Fmapi_TEXT.ForeColor = Color.Red
             Check_for_Fmapi.Checked = False
-            If FoundationTypeInp = 2 Or Foundation_is_Embedded = True Then   ' if FoundationTypeInp is unspecified or Server Core or embedded - disable possibility to check missing Fmapi updates
+            If FoundationTypeInp = W2008R2CORE Or Foundation_is_Embedded = True Then   ' if FoundationTypeInp is unspecified or Server Core or embedded - disable possibility to check missing Fmapi updates
                 Check_for_Fmapi.Enabled = False
                 Fmapi_TEXT.Text = "not found"
                 Dim ToolTipp_2 As String
@@ -548,7 +548,7 @@ Public Class Get_Check_Options1
             WindowsActivation_TEXT.ForeColor = Color.Red
             Check_for_WindowsActivation.Checked = False
             WindowsActivation_TEXT.Text = "not found"
-            If Foundation_is_Embedded = True Or FoundationTypeInp = 2 Then ' if embedded or server core - disable possibility to check missing WindowsActivation updates
+            If Foundation_is_Embedded = True Or FoundationTypeInp = W2008R2CORE Then ' if embedded or server core - disable possibility to check missing WindowsActivation updates
                 Check_for_WindowsActivation.Enabled = False
                 Dim ToolTipp_2 As String
                 If Foundation_is_Embedded = True Then ToolTipp_2 = "embedded" Else ToolTipp_2 = "Server Core"
@@ -575,7 +575,7 @@ Public Class Get_Check_Options1
             ClientBPA_TEXT.Text = "not found"
             ' Only type 3 unlocks this box. Type 4 and every other type, embedded ones included,
             ' lock it with the server tooltip. This matches ClientBPA_change_possible in Load.
-            If FoundationTypeInp = 3 Then
+            If FoundationTypeInp = W7x64 Then
                 Check_for_ClientBPA.Enabled = True
                 ToolTip1.SetToolTip(Check_for_ClientBPA, "ClientBPA not found!" & vbCrLf _
                     & "If this box is unchecked, ClientBPA updates will be treated as removable!" & vbCrLf _
@@ -760,7 +760,7 @@ Public Class Get_Check_Options1
             WIF_TEXT.ForeColor = Color.Red
             WIF_TEXT.Text = "WIF not found"
             ' Type 2 locks this box the same way an embedded system does.
-            If Foundation_is_Embedded = True Or FoundationTypeInp = 2 Then
+            If Foundation_is_Embedded = True Or FoundationTypeInp = W2008R2CORE Then
                 ToolTip1.SetToolTip(Check_for_WIF, "WIF cannot be installed on Windows Embedded or Server Core!" & vbCrLf & "You cannot check this box!")
                 Check_for_WIF.Checked = False
                 Check_for_WIF.Enabled = False
@@ -784,7 +784,7 @@ Public Class Get_Check_Options1
         Else
             WUA_TEXT.ForeColor = Color.Red
             WUA_TEXT.Text = "WUA not found"
-            If Foundation_is_Embedded = True Or FoundationTypeInp = 2 Then
+            If Foundation_is_Embedded = True Or FoundationTypeInp = W2008R2CORE Then
                 ToolTip1.SetToolTip(Check_for_WUA, "WUA cannot be installed on Windows Embedded or Server Core!" & vbCrLf & "You cannot check this box!")
                 Check_for_WUA.Checked = False
                 Check_for_WUA.Enabled = False
@@ -876,7 +876,7 @@ Public Class Get_Check_Options1
 
         ' Type 2 and embedded systems block forcing these two, as Set_Standard_Values_Other_Additions
         ' locks them there.
-        If FoundationTypeInp = 2 Or Foundation_is_Embedded = True Then
+        If FoundationTypeInp = W2008R2CORE Or Foundation_is_Embedded = True Then
             Fmapi_change_possible = False  ' if FoundationTypeInp is unspecified - disable possibility to check missing Fmapi updates
             WindowsActivation_change_possible = False ' if FoundationTypeInp is unspecified - disable possibility to check missing WindowsActivation updates
         Else
@@ -897,14 +897,14 @@ Public Class Get_Check_Options1
         End If
 
         ' ClientBPA can be forced only on type 3, and AMDCoreParking only on types 3 and 4.
-        If FoundationTypeInp = 3 Then ClientBPA_change_possible = True Else ClientBPA_change_possible = False 'ClientBPA
-        If FoundationTypeInp = 3 Or FoundationTypeInp = 4 Then AMDCoreParking_change_possible = True Else AMDCoreParking_change_possible = False 'AMDCoreParking
+        If FoundationTypeInp = W7x64 Then ClientBPA_change_possible = True Else ClientBPA_change_possible = False 'ClientBPA
+        If FoundationTypeInp = W7x64 Or FoundationTypeInp = W7x86 Then AMDCoreParking_change_possible = True Else AMDCoreParking_change_possible = False 'AMDCoreParking
 
         ' Any FoundationTypeInp not listed here leaves the flags of this block at their field
         ' default of False, the same result as cases 6 to 9. The flags set above this Select do
         ' not depend on it.
         Select Case FoundationTypeInp
-            Case 2  ' 2 = Unspecified Server 32-Bit ** introduced since 0.5.3.2 (12.07.11)
+            Case W2008R2CORE  ' introduced since 0.5.3.2 (12.07.11)
                 Server_Addition_change_possible = True
                 ADFS_change_possible = True
                 MediaServer_change_possible = False
@@ -917,7 +917,7 @@ Public Class Get_Check_Options1
                 WIF_change_possible = False
                 WUA_change_possible = False
 
-            Case 1   ' 1 = Unspecified Server 64-Bit
+            Case W2008R2
 
                 Server_Addition_change_possible = True
                 ADFS_change_possible = True
@@ -931,7 +931,7 @@ Public Class Get_Check_Options1
                 WIF_change_possible = True
                 WUA_change_possible = True
 
-            Case 5   ' 5 = Server 2008 R2 64-Bit
+            Case WMS2011
                 Server_Addition_change_possible = True
                 ADFS_change_possible = True
                 MediaServer_change_possible = False
@@ -944,7 +944,7 @@ Public Class Get_Check_Options1
                 WIF_change_possible = True
                 WUA_change_possible = True
 
-            Case 10   ' 10 = Server 2008 R2 Core 64-Bit
+            Case SBS2011
                 Server_Addition_change_possible = True
                 ADFS_change_possible = True
                 MediaServer_change_possible = False
@@ -957,7 +957,7 @@ Public Class Get_Check_Options1
                 WIF_change_possible = True
                 WUA_change_possible = True
 
-            Case 11, 12 '  11 Embedded Standard, 12 Embedded POSReady
+            Case WSS2008, WHS2011
                 Server_Addition_change_possible = True
                 ADFS_change_possible = False
                 MediaServer_change_possible = False
@@ -970,7 +970,7 @@ Public Class Get_Check_Options1
                 WIF_change_possible = True
                 WUA_change_possible = True
 
-            Case 3, 4   '3= Win7 32-Bit, 4 = WIN7 64-Bit     '(FoundationType)
+            Case W7x64, W7x86
                 Server_Addition_change_possible = False
                 ADFS_change_possible = False
                 MediaServer_change_possible = False
@@ -983,7 +983,7 @@ Public Class Get_Check_Options1
                 WIF_change_possible = True
                 WUA_change_possible = True
 
-            Case 6, 7, 8, 9
+            Case W7Ex64, W7Ex86, W7Ex64I, W7Ex86I
                 Server_Addition_change_possible = False
                 ADFS_change_possible = False
                 MediaServer_change_possible = False

@@ -100,13 +100,13 @@ Public Class Get_Check_Options2
             ' Each blocked group shows its count in red and is disabled and unchecked. Unchecking
             ' raises its CheckedChanged handler, which refreshes the tooltip saying those packages
             ' will be marked removable.
-            If FoundationTypeInp = 2 Then
+            If FoundationTypeInp = W2008R2CORE Then
                 MSMQ_NUM.ForeColor = Color.Red
                 USE_MSMQ.Enabled = False
                 USE_MSMQ.Checked = False
 
             End If
-            If Not (FoundationTypeInp = 12 Or FoundationTypeInp = 11 Or Foundation_is_Client) Then
+            If Not (FoundationTypeInp = WHS2011 Or FoundationTypeInp = WSS2008 Or Foundation_is_Client) Then
                 WMP_NUM.ForeColor = Color.Red
                 USE_WMP.Enabled = False
                 USE_WMP.Checked = False
@@ -123,20 +123,20 @@ Public Class Get_Check_Options2
                 USE_VMdriver.Checked = False
 
             End If
-            If Not (FoundationTypeInp = 2 Or FoundationTypeInp = 1) Then
+            If Not (FoundationTypeInp = W2008R2CORE Or FoundationTypeInp = W2008R2) Then
                 Cluster_NUM.ForeColor = Color.Red
                 USE_Cluster.Enabled = False
                 USE_Cluster.Checked = False
 
             End If
-            If Not (FoundationTypeInp = 2 Or FoundationTypeInp = 1 Or FoundationTypeInp = 5) Then
+            If Not (FoundationTypeInp = W2008R2CORE Or FoundationTypeInp = W2008R2 Or FoundationTypeInp = WMS2011) Then
                 HyperV_NUM.ForeColor = Color.Red
                 USE_HyperV.Enabled = False
                 USE_HyperV.Checked = False
 
             End If
 
-            If FoundationTypeInp <> 1 Then
+            If FoundationTypeInp <> W2008R2 Then
                 remoteFX_NUM.ForeColor = Color.Red
                 USE_remoteFX.Enabled = False
                 USE_remoteFX.Checked = False
@@ -158,11 +158,11 @@ Public Class Get_Check_Options2
             spsuperseded_NOT_RUN.Visible = RTM_FILES_FOUND
 
             Select Case FoundationTypeInp
-                Case 2
-                Case 1, 5
-                Case 10
-                Case 11
-                Case 12
+                Case W2008R2CORE
+                Case W2008R2, WMS2011
+                Case SBS2011
+                Case WSS2008
+                Case WHS2011
             End Select
 
             ' This runs after the VMdriver check above. On a server, USE_VMdriver therefore ends
@@ -303,7 +303,7 @@ Public Class Get_Check_Options2
     Private Sub USE_HyperV_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles USE_HyperV.CheckedChanged
         Set_Tooltip_text("Hyper-V", HyperV_NUM, USE_HyperV.Checked, USE_HyperV)
         ' remoteFX stays locked where Load blocked it (any foundation but type 1).
-        If USE_HyperV.Checked = True And FoundationTypeInp = 1 Then
+        If USE_HyperV.Checked = True And FoundationTypeInp = W2008R2 Then
             USE_remoteFX.Enabled = True
             USE_remoteFX.Checked = Old_remoteFX_Checked
         Else

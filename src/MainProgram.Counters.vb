@@ -224,7 +224,7 @@ Partial Module MainProgram
                 basecom_counter_index = basecom_counter_index + 1 '....................................... RemoteFX ' The WDS service is a criteria for adding the package. - it is found on both server and client platforms
                 ' This depends on FoundationTypeInp directly rather than on the Foundation_is_
                 ' flags. Only values 1 and 2 let RemoteFX packages be counted.
-                If .Is_RemoteFx_update And (FoundationTypeInp = 1 Or FoundationTypeInp = 2) Then
+                If .Is_RemoteFx_update And (FoundationTypeInp = W2008R2 Or FoundationTypeInp = W2008R2CORE) Then
                     add_counters(basecom_counter_index, bas_com_counter_in, Base_Com_counter_ref, base_com_counter_ADD, base_com_counter_remove)
                     Fund_added = True
                 End If

@@ -137,18 +137,18 @@ Partial Module MainProgram
             Pack0.Down_load_path = ""
 
             ' WinType is indexed by the same edition numbers the Select Case below uses.
-            WinType(1) = "W2008R2"
-            WinType(2) = "W2008R2Core"
-            WinType(3) = "Win7x64"
-            WinType(4) = "Win7x86"
-            WinType(5) = "WMS2011"
-            WinType(6) = "Win7_E_x64"
-            WinType(7) = "Win7_E_x86"
-            WinType(8) = "Win7_E_x64I"
-            WinType(9) = "Win7_E_x86I"
-            WinType(10) = "SBS 2011"
-            WinType(11) = "WSS 2008R2"
-            WinType(12) = "WHS 2011"
+            WinType(W2008R2) = "W2008R2"
+            WinType(W2008R2CORE) = "W2008R2Core"
+            WinType(W7x64) = "Win7x64"
+            WinType(W7x86) = "Win7x86"
+            WinType(WMS2011) = "WMS2011"
+            WinType(W7Ex64) = "Win7_E_x64"
+            WinType(W7Ex86) = "Win7_E_x86"
+            WinType(W7Ex64I) = "Win7_E_x64I"
+            WinType(W7Ex86I) = "Win7_E_x86I"
+            WinType(SBS2011) = "SBS 2011"
+            WinType(WSS2008) = "WSS 2008R2"
+            WinType(WHS2011) = "WHS 2011"
 
             Debug_weit = False
 
@@ -457,11 +457,11 @@ Geht_weiter:
                 GoTo Fehler_Anzeigen
             End If
 
-            ' The numbers are the WinType indices. Each one picks the matching embedded reference
+            ' The edition codes are the WinType indices. Each one picks the matching embedded reference
             ' list and sets the platform flags that every later filter reads.
             Select Case FoundationTypeInp
 
-                Case 1
+                Case W2008R2
                     BRITENIX_ref = "w2008r2-Ref.txt"
                     Foundation_is_Server = True
                     Foundation_is_x64 = True
@@ -470,7 +470,7 @@ Geht_weiter:
                     ' a leading LF. The loop below strips it.
                     Parts = My.Resources.w2008r2_Ref.Split(CChar(vbCrLf))
 
-                Case 2
+                Case W2008R2CORE
                     BRITENIX_ref = "w2008r2Core-Ref.txt"
                     Foundation_is_Server = True
                     Foundation_is_x64 = True
@@ -479,7 +479,7 @@ Geht_weiter:
                     ADFS_is_installed = False
                     Parts = My.Resources.w2008r2Core_Ref.Split(CChar(vbCrLf))
 
-                Case 5
+                Case WMS2011
                     BRITENIX_ref = "wMS2011-Ref.txt"
                     Foundation_is_Server = True
                     Foundation_is_x64 = True
@@ -487,14 +487,14 @@ Geht_weiter:
                     MediaServer_is_installed = False
                     Parts = My.Resources.WMS2011_Ref.Split(CChar(vbCrLf))
 
-                Case 10
+                Case SBS2011
                     BRITENIX_ref = "SBS2011ess-Ref.txt"
                     Foundation_is_Server = True
                     Foundation_is_x64 = True
                     MediaServer_is_installed = False
                     Parts = My.Resources.SBS2011ess_Ref.Split(CChar(vbCrLf))
 
-                Case 11
+                Case WSS2008
                     BRITENIX_ref = "WSS2008ess-Ref.txt"
                     Foundation_is_Server = True
                     Foundation_is_x64 = True
@@ -504,7 +504,7 @@ Geht_weiter:
                     ADLDS_is_installed = False
                     Parts = My.Resources.WSS2008ess_Ref.Split(CChar(vbCrLf))
 
-                Case 12
+                Case WHS2011
                     BRITENIX_ref = "WHS2011-Ref.txt"
                     Foundation_is_Server = True
                     Foundation_is_x64 = True
@@ -514,21 +514,21 @@ Geht_weiter:
                     ADLDS_is_installed = False
                     Parts = My.Resources.WHS2011_Ref.Split(CChar(vbCrLf))
 
-                Case 3
+                Case W7x64
                     BRITENIX_ref = "w7-x64-Ref.txt"
                     Foundation_is_Client = True
                     Foundation_is_x64 = True
                     Foundation_is_WMP_Possible = True
                     Parts = My.Resources.w7_x64_Ref.Split(CChar(vbCrLf))
 
-                Case 4
+                Case W7x86
                     BRITENIX_ref = "w7-x86-Ref.txt"
                     Foundation_is_Client = True
                     Foundation_is_x86 = True
                     Foundation_is_WMP_Possible = True
                     Parts = My.Resources.w7_x86_Ref.Split(CChar(vbCrLf))
 
-                Case 6
+                Case W7Ex64
                     BRITENIX_ref = "w7-E-x64-Ref.txt"
                     Foundation_is_Client = True
                     Foundation_is_x64 = True
@@ -537,7 +537,7 @@ Geht_weiter:
                     ADLDS_is_installed = False
                     Parts = My.Resources.w7_E_x64_Ref.Split(CChar(vbCrLf))
 
-                Case 7
+                Case W7Ex86
                     BRITENIX_ref = "w7-E-x86-Ref.txt"
                     Foundation_is_Client = True
                     Foundation_is_x86 = True
@@ -546,7 +546,7 @@ Geht_weiter:
                     ADLDS_is_installed = False
                     Parts = My.Resources.w7_E_x86_Ref.Split(CChar(vbCrLf))
 
-                Case 8
+                Case W7Ex64I
                     BRITENIX_ref = "w7-E-x64-Install-Ref.txt"
                     Foundation_is_Client = True
                     Foundation_is_x64 = True
@@ -555,7 +555,7 @@ Geht_weiter:
                     ADLDS_is_installed = False
                     Parts = My.Resources.W7_E_x64_install_Ref.Split(CChar(vbCrLf))
 
-                Case 9
+                Case W7Ex86I
                     BRITENIX_ref = "w7-E-x86-Install-Ref.txt"
                     Foundation_is_Client = True
                     Foundation_is_x86 = True
@@ -625,7 +625,7 @@ Geht_weiter:
                 If (Speziq = 10 Or Speziq = 11) And Foundation_is_x86 Then
                     Continue For
                 End If
-                If Speziq = 12 And FoundationTypeInp = 2 Then
+                If Speziq = 12 And FoundationTypeInp = W2008R2CORE Then
                     Continue For
                 End If
                 If Speziq >= 14 And Speziq <= 35 And Not Foundation_is_Embedded Then
@@ -671,7 +671,7 @@ Geht_weiter:
             Next
 
             'MSMQ
-            If FoundationTypeInp <> 2 Then
+            If FoundationTypeInp <> W2008R2CORE Then
                 For q = 1 To NumberOfMSMQ_updates
                     For js = 1 To x
                         If Pack(js).KB = MSMQ_Updates(q) Then
@@ -792,7 +792,7 @@ Geht_weiter:
             End If
 
             'Remote FX
-            If FoundationTypeInp = 1 Then
+            If FoundationTypeInp = W2008R2 Then
                 For q = 1 To NumberOfremoteFX_updates
                     For js = 1 To x
                         If Pack(js).KB = remoteFX_Updates(q) Then
@@ -824,7 +824,7 @@ Geht_weiter:
             End If
 
             'Cluster
-            If FoundationTypeInp = 1 Or FoundationTypeInp = 2 Then
+            If FoundationTypeInp = W2008R2 Or FoundationTypeInp = W2008R2CORE Then
                 For q = 1 To NumberOfCluster_updates
                     For js = 1 To x
                         If Pack(js).KB = Cluster_Updates(q) Then
@@ -871,7 +871,7 @@ Geht_weiter:
             End If
 
             'ADLDS
-            If FoundationTypeInp = 3 Or FoundationTypeInp = 4 Then
+            If FoundationTypeInp = W7x64 Or FoundationTypeInp = W7x86 Then
                 For q = 1 To NumberOfADLDS_updates
                     For js = 1 To x
                         If Pack(js).KB = ADLDS_Updates(q) Then
@@ -980,7 +980,7 @@ Geht_weiter:
             End If
 
             'ADFS
-            If FoundationTypeInp = 1 Or FoundationTypeInp = 5 Or FoundationTypeInp = 10 Then
+            If FoundationTypeInp = W2008R2 Or FoundationTypeInp = WMS2011 Or FoundationTypeInp = SBS2011 Then
                 For q = 1 To NumberOfADFS_updates
                     For js = 1 To x
                         If Pack(js).KB = ADFS_Updates(q) Then
@@ -1016,7 +1016,7 @@ Geht_weiter:
             End If
 
             'BPA
-            If Foundation_is_Server Or FoundationTypeInp = 3 Then
+            If Foundation_is_Server Or FoundationTypeInp = W7x64 Then
                 For q = 1 To NumberOfBPA_updates
                     For js = 1 To x
                         If Pack(js).KB = BPA_Updates(q).kb Then
@@ -1038,7 +1038,7 @@ Geht_weiter:
             End If
 
             'Nur Client-BPA is OK, Server-BPA wird bei Client auf False gesetzt
-            If FoundationTypeInp = 3 Then
+            If FoundationTypeInp = W7x64 Then
                 ServerBPA_is_installed = False
                 If ClientBPA_is_installed Then
                     Other_Addition_is_installed = True
@@ -1547,7 +1547,7 @@ Naechstes_Update:
                         If Aus2 = 0 Then
                             ii = ii + 1
                         End If
-                    ElseIf (Not getop1.Check_for_WIF.Checked Or FoundationTypeInp = 2) AndAlso (.Is_WIF_update And Not WIF_is_installed And Not DoNotIgnoreAny) Then
+                    ElseIf (Not getop1.Check_for_WIF.Checked Or FoundationTypeInp = W2008R2CORE) AndAlso (.Is_WIF_update And Not WIF_is_installed And Not DoNotIgnoreAny) Then
                         If Aus2 = 0 Then
                             ii = ii + 1
                         End If
@@ -1810,7 +1810,7 @@ Skip_uninstallpackages:
             ' 900-pixel form.
             TextPos.Y = CInt(TextPos.Y - 8 * getop1.Size.Height / 600)
             getop1.IE8_TEXT.Location = TextPos
-            If Not IE9_is_installed Or FoundationTypeInp = 2 Then getop1.IE9_TEXT.ForeColor = Color.Red
+            If Not IE9_is_installed Or FoundationTypeInp = W2008R2CORE Then getop1.IE9_TEXT.ForeColor = Color.Red
             getop1.IE9_TEXT.Visible = True
             getop1.MissingPackages.Text = getop2.MissingPackages.Text
             Call Cal_counters(getop1, getop2, Pack, x)
@@ -2134,7 +2134,7 @@ Skip_uninstallpackages:
                 Call Cal_counters(getop1, getop2, Pack, x)
             End If
 
-            If Not getop2.USE_remoteFX.Checked And getop2.USE_remoteFX.Enabled And FoundationTypeInp = 1 Then
+            If Not getop2.USE_remoteFX.Checked And getop2.USE_remoteFX.Enabled And FoundationTypeInp = W2008R2 Then
                 Achtung = "remoteFX"
                 getop2.Outputfilename.Text = Achtung & "packages"
                 js = 0
@@ -2192,7 +2192,7 @@ Skip_uninstallpackages:
                 Call Cal_counters(getop1, getop2, Pack, x)
             End If
 
-            If (FoundationTypeInp = 1 Or FoundationTypeInp = 2) AndAlso (Not getop2.USE_Cluster.Checked And getop2.USE_Cluster.Enabled) Then
+            If (FoundationTypeInp = W2008R2 Or FoundationTypeInp = W2008R2CORE) AndAlso (Not getop2.USE_Cluster.Checked And getop2.USE_Cluster.Enabled) Then
                 Achtung = "cluster"
                 getop2.Outputfilename.Text = Achtung & "packages"
                 js = 0

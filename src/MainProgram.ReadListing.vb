@@ -499,10 +499,10 @@ others:
                         If FoundationType = 0 Then
                             Select Case p.Plattform
                                 Case "x86"
-                                    FoundationType = 9
+                                    FoundationType = W7Ex86I
                                     Foundation_is_Embedded = True
                                 Case "x64"
-                                    FoundationType = 8
+                                    FoundationType = W7Ex64I
                                     Foundation_is_Embedded = True
                             End Select
 
@@ -517,10 +517,10 @@ others:
                         If FoundationType = 0 Then
                             Select Case p.Plattform
                                 Case "x86"
-                                    FoundationType = 9
+                                    FoundationType = W7Ex86I
                                     Foundation_is_Embedded = True
                                 Case "x64"
-                                    FoundationType = 8
+                                    FoundationType = W7Ex64I
                                     Foundation_is_Embedded = True
                             End Select
 
@@ -623,9 +623,9 @@ others:
                         If FoundationType = 0 Then
                             Select Case p.Plattform
                                 Case "x86"
-                                    FoundationType = 4
+                                    FoundationType = W7x86
                                 Case "x64"
-                                    FoundationType = 3
+                                    FoundationType = W7x64
                             End Select
 
                         End If
@@ -973,7 +973,7 @@ others:
                         End If
 
                     Case "ServerCore-Package"
-                        FoundationType = 2
+                        FoundationType = W2008R2CORE
                         If p.VersionText = "6.1.7601.17514" Then
                             p.KB = 976932
                             p.filename = "Windows6.1-KB" & p.KB & "-" & p.Plattform & ".msu"
@@ -992,7 +992,7 @@ others:
                             English_lp_installed = True
                         End If
                         If FoundationType = 0 Then
-                            FoundationType = 1
+                            FoundationType = W2008R2
                         End If
                         If p.VersionText = "6.1.7601.17514" Then
                             p.KB = 976932
@@ -1120,7 +1120,7 @@ others:
 
                     Case "2460765-TopLevel", "2460767-TopLevel"
                         p.filename = "(included)"
-                        FoundationType = 5
+                        FoundationType = WMS2011
                     Case Else
                         If Mid(p.Name, 1, 9) = "LocalPack" Then
                             If p.VersionText = "6.1.7601.17514" Then
@@ -1162,10 +1162,10 @@ others:
                                     p.KB = 976932
                                     Select Case p.Plattform
                                         Case "x86"
-                                            FoundationType = 7
+                                            FoundationType = W7Ex86
                                             Foundation_is_Embedded = True
                                         Case "x64"
-                                            FoundationType = 6
+                                            FoundationType = W7Ex64
                                             Foundation_is_Embedded = True
                                     End Select
                                 Else

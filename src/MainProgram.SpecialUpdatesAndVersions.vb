@@ -174,26 +174,26 @@ Partial Module MainProgram
         '11.04.2011 2603229 2609678	WIN7ANDW2KR2-KB2603229-x64.msu|WIN7ANDW2KR2-KB2603229-x86.msu	WinMS-BPAClientBPAModel-Update~C9F7D1BE-926A-4C37-BFB5-AB68CB1203FC*	Windows6.1-KB2652021-x86.msp?	ModelUpdate|BPA|	v1.0 (Update)	September 6, 2011 | October |	
         '********************************************************************************************************************************start ClientBPA Group		
 
-        PackSpezi(SBS2011).KB = 2603229
-        PackSpezi(SBS2011).VersionText = "6.1.1.0"
-        PackSpezi(SBS2011).Name = PackSpezi(SBS2011).KB
-        PackSpezi(SBS2011).Language = ""
-        PackSpezi(SBS2011).ReleaseType = "Update"
+        PackSpezi(10).KB = 2603229
+        PackSpezi(10).VersionText = "6.1.1.0"
+        PackSpezi(10).Name = PackSpezi(10).KB
+        PackSpezi(10).Language = ""
+        PackSpezi(10).ReleaseType = "Update"
         'End of SBS2011
 
-        PackSpezi(WSS2008) = PackSpezi(SBS2011)
-        PackSpezi(WSS2008).Name = "BF_" & PackSpezi(WSS2008).KB
-        PackSpezi(WSS2008).LDR_Pack = True
+        PackSpezi(11) = PackSpezi(10)
+        PackSpezi(11).Name = "BF_" & PackSpezi(11).KB
+        PackSpezi(11).LDR_Pack = True
 
         '23.04.2012	958488	958488	SBS2011-Essentials-Addons-Package		Update							embedded; TopLevel for RSAT
-        PackSpezi(WHS2011).KB = 958488
-        PackSpezi(WHS2011).VersionText = "6.2.7600.16513"
-        PackSpezi(WHS2011).Name = PackSpezi(WHS2011).KB
-        PackSpezi(WHS2011).Language = ""
-        PackSpezi(WHS2011).ReleaseType = "Update"
+        PackSpezi(12).KB = 958488
+        PackSpezi(12).VersionText = "6.2.7600.16513"
+        PackSpezi(12).Name = PackSpezi(12).KB
+        PackSpezi(12).Language = ""
+        PackSpezi(12).ReleaseType = "Update"
         ' The fixed "-v6001" suffix replaces the Build rule, which would add no "-v" for Build
         ' 7600.
-        PackSpezi(WHS2011).filename = "Windows6.1-KB" & PackSpezi(WHS2011).KB & "-" & PackSpezi(WHS2011).Plattform & "-v6001.msu"
+        PackSpezi(12).filename = "Windows6.1-KB" & PackSpezi(12).KB & "-" & PackSpezi(12).Plattform & "-v6001.msu"
 
 
         'Winman
@@ -403,7 +403,7 @@ Partial Module MainProgram
                 End If
             End If
 
-            ' Slots given a filename above, such as 4 to 7 and WHS2011, keep it, and the Build
+            ' Slots given a filename above, such as 4 to 7 and 12, keep it, and the Build
             ' rule below is skipped for them.
             If PackSpezi(Index1).filename = "" Then
                 If PackSpezi(Index1).Version.Build <= 1 Or PackSpezi(Index1).Version.Build > 1000 Then

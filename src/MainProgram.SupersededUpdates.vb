@@ -49,18 +49,14 @@ Partial Module MainProgram
         Superseded(9).Nr = 980294
         Superseded(9).Newest = "2667241"
 
-        ' SBS2011, WSS2008 and WHS2011 fill the index positions between 9 and 13, so they have to
-        ' resolve to 10, 11 and 12 in some order and be distinct. If two of them coincided, or one
-        ' fell outside that gap, one slot would be overwritten. Another slot between 10 and 12
-        ' would then keep whatever it held before and still be sorted as a live entry.
-        Superseded(SBS2011).Nr = 980915
-        Superseded(SBS2011).Newest = "2664375"
+        Superseded(10).Nr = 980915
+        Superseded(10).Newest = "2664375"
 
-        Superseded(WSS2008).Nr = 981156
-        Superseded(WSS2008).Newest = "2621440, 2647409"
+        Superseded(11).Nr = 981156
+        Superseded(11).Newest = "2621440, 2647409"
 
-        Superseded(WHS2011).Nr = 981704
-        Superseded(WHS2011).Newest = "2642947"
+        Superseded(12).Nr = 981704
+        Superseded(12).Newest = "2642947"
 
         Superseded(13).Nr = 982010
         Superseded(13).Newest = "2607070"
@@ -1564,7 +1560,7 @@ Partial Module MainProgram
         ' 2554629, 2554634 and 2554636.
         Select Case FoundationTypeInp
 
-            Case 10
+            Case SBS2011
                 AnzSuperseded += 1
                 Superseded(AnzSuperseded).Nr = 2569105
                 Superseded(AnzSuperseded).Newest = "2630429"
@@ -1577,7 +1573,7 @@ Partial Module MainProgram
                 Superseded(AnzSuperseded).Nr = 2663957
                 Superseded(AnzSuperseded).Newest = "2630429"
 
-            Case 12
+            Case WHS2011
                 AnzSuperseded += 1
                 Superseded(AnzSuperseded).Nr = 2569105
                 Superseded(AnzSuperseded).Newest = "2630434"
@@ -1590,7 +1586,7 @@ Partial Module MainProgram
                 Superseded(AnzSuperseded).Nr = 2663957
                 Superseded(AnzSuperseded).Newest = "2630434"
 
-            Case 11
+            Case WSS2008
                 AnzSuperseded += 1
                 Superseded(AnzSuperseded).Nr = 2569105
                 Superseded(AnzSuperseded).Newest = "2630436"

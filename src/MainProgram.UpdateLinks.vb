@@ -104,15 +104,13 @@ Partial Module MainProgram
         Update_Link(8).x64 = "Server/media server"
 
         Update_Link(9).Nr = 968211
-        ' These three slots use named constants instead of literals. They must fill exactly the
-        ' positions between 9 and 13, or an entry overwrites another one or leaves a zero slot.
-        Update_Link(SBS2011).Nr = 968212
-        Update_Link(WSS2008).Nr = 969168
-        Update_Link(WSS2008).x64 = "Client and Server/Additions"
-        Update_Link(WSS2008).x86 = "Client/Additions"
-        Update_Link(WHS2011).Nr = 970985
-        Update_Link(WHS2011).x64 = "Client and Server/server or RSAT"
-        Update_Link(WHS2011).x86 = "Client/RSAT"
+        Update_Link(10).Nr = 968212
+        Update_Link(11).Nr = 969168
+        Update_Link(11).x64 = "Client and Server/Additions"
+        Update_Link(11).x86 = "Client/Additions"
+        Update_Link(12).Nr = 970985
+        Update_Link(12).x64 = "Client and Server/server or RSAT"
+        Update_Link(12).x86 = "Client/RSAT"
         Update_Link(13).Nr = 971033
         Update_Link(13).x64 = "Client and Server/Additions"
         Update_Link(13).x86 = "Client/Additions"

@@ -6,8 +6,6 @@ Imports Microsoft.Win32
 
 Partial Module MainProgram
 
-    Public Const WHS2011 As Integer = 12
-
     Public Const SystemReadiness As String = "SystemReadiness"
     Public Const WinHelp As String = "WinHelp"
     Public Const Fmapi As String = "Fmapi"
@@ -39,14 +37,12 @@ Partial Module MainProgram
         OldUpdatesThatApply(7) = 983246
         OldUpdatesThatApply(8) = 2264107
         OldUpdatesThatApply(9) = 2305420
-        ' SBS2011, WSS2008 and WHS2011 are used here only as the indices 10, 11 and 12. Changing
-        ' their values would move or overwrite entries in every list that indexes this way.
-        OldUpdatesThatApply(SBS2011) = 2393802
+        OldUpdatesThatApply(10) = 2393802
 
 
-        OldUpdatesThatApply(WSS2008) = 2408168
+        OldUpdatesThatApply(11) = 2408168
 
-        OldUpdatesThatApply(WHS2011) = 2446496
+        OldUpdatesThatApply(12) = 2446496
         OldUpdatesThatApply(13) = 2498472
 
         OldUpdatesThatApply(14) = 975697
@@ -124,9 +120,9 @@ Partial Module MainProgram
         Beta_Updates(7) = 2448827
         Beta_Updates(8) = 963027
         Beta_Updates(9) = 967062
-        Beta_Updates(SBS2011) = 975517
-        Beta_Updates(WSS2008) = 969897
-        Beta_Updates(WHS2011) = 970858
+        Beta_Updates(10) = 975517
+        Beta_Updates(11) = 969897
+        Beta_Updates(12) = 970858
         Beta_Updates(13) = 971180
         Beta_Updates(14) = 974293
         Beta_Updates(15) = 971961
@@ -155,11 +151,11 @@ Partial Module MainProgram
         IE8_Updates(9) = 2530548
 
 
-        IE8_Updates(SBS2011) = 2544521
+        IE8_Updates(10) = 2544521
 
-        IE8_Updates(WSS2008) = 2559049
+        IE8_Updates(11) = 2559049
 
-        IE8_Updates(WHS2011) = 2569126
+        IE8_Updates(12) = 2569126
         IE8_Updates(13) = 2586448
         IE8_Updates(14) = 2598845
 
@@ -205,11 +201,11 @@ Partial Module MainProgram
         RSAT_Updates(9) = 2530309
 
 
-        RSAT_Updates(SBS2011) = 2531907
+        RSAT_Updates(10) = 2531907
 
 
-        RSAT_Updates(WSS2008) = 2539513
-        RSAT_Updates(WHS2011) = 2545735
+        RSAT_Updates(11) = 2539513
+        RSAT_Updates(12) = 2545735
         RSAT_Updates(13) = 2568771
         RSAT_Updates(14) = 2581690
         RSAT_Updates(15) = 2589154
@@ -251,11 +247,11 @@ Partial Module MainProgram
 
         ADLDS_Updates(9) = 2580503
 
-        ADLDS_Updates(SBS2011) = 2601626
+        ADLDS_Updates(10) = 2601626
 
-        ADLDS_Updates(WSS2008) = 2616886
+        ADLDS_Updates(11) = 2616886
 
-        ADLDS_Updates(WHS2011) = 2621146
+        ADLDS_Updates(12) = 2621146
 
         ADLDS_Updates(13) = 2641962
 
@@ -327,13 +323,13 @@ Partial Module MainProgram
             Embedded_Updates(9) = 2663820
 
 
-            Embedded_Updates(SBS2011) = 2664186
+            Embedded_Updates(10) = 2664186
 
 
-            Embedded_Updates(WSS2008) = 2483177
+            Embedded_Updates(11) = 2483177
 
-            ' WSS2008 is used only as the number 11, the highest index filled above.
-            NumberOfEmbedded_updates = WSS2008
+            ' 11 is the highest index filled above.
+            NumberOfEmbedded_updates = 11
             Array.Sort(Embedded_Updates, 1, NumberOfEmbedded_updates)
         End If
 
@@ -362,7 +358,7 @@ Partial Module MainProgram
         Other_Addition_Updates(9).kb = 2506143
 
 
-        Other_Addition_Updates(SBS2011).kb = 2646060
+        Other_Addition_Updates(10).kb = 2646060
         Other_Addition_Updates(1).name = WinHelp
         Other_Addition_Updates(2).name = Fmapi
         Other_Addition_Updates(3).name = MSAgent
@@ -377,10 +373,10 @@ Partial Module MainProgram
 
         Other_Addition_Updates(9).name = WinMan
 
-        Other_Addition_Updates(SBS2011).name = AMDCoreParking
+        Other_Addition_Updates(10).name = AMDCoreParking
 
-        ' SBS2011 is used only as the number 10, the highest index filled above.
-        NumberOfOther_Addition_updates = SBS2011
+        ' 10 is the highest index filled above.
+        NumberOfOther_Addition_updates = 10
 
     End Sub
     Sub Get_Cluster_Updates()
@@ -398,11 +394,11 @@ Partial Module MainProgram
         Cluster_Updates(9) = 2550894
 
 
-        Cluster_Updates(SBS2011) = 2552040
+        Cluster_Updates(10) = 2552040
 
-        Cluster_Updates(WSS2008) = 2575625
+        Cluster_Updates(11) = 2575625
 
-        Cluster_Updates(WHS2011) = 2578113
+        Cluster_Updates(12) = 2578113
         Cluster_Updates(13) = 2579052
         Cluster_Updates(14) = 2580360
         Cluster_Updates(15) = 2606025
@@ -481,13 +477,13 @@ Partial Module MainProgram
         HyperV_Updates(8) = 2550569
         HyperV_Updates(9) = 2568088
 
-        HyperV_Updates(SBS2011) = 2586470
+        HyperV_Updates(10) = 2586470
 
 
-        HyperV_Updates(WSS2008) = 2608694
+        HyperV_Updates(11) = 2608694
 
 
-        HyperV_Updates(WHS2011) = 2636573
+        HyperV_Updates(12) = 2636573
 
         HyperV_Updates(13) = 2587660
 
@@ -516,13 +512,13 @@ Partial Module MainProgram
         IIS_Updates(8) = 2550766
         IIS_Updates(9) = 2551090
 
-        IIS_Updates(SBS2011) = 2551687
+        IIS_Updates(10) = 2551687
 
 
-        IIS_Updates(WSS2008) = 2560289
+        IIS_Updates(11) = 2560289
 
 
-        IIS_Updates(WHS2011) = 2566314
+        IIS_Updates(12) = 2566314
         IIS_Updates(13) = 2581719
         IIS_Updates(14) = 2587894
         IIS_Updates(15) = 2593591
@@ -589,15 +585,15 @@ Partial Module MainProgram
         BPA_Updates(9).name = "BPA for Application Server"
 
 
-        BPA_Updates(SBS2011).kb = 2386667
-        BPA_Updates(SBS2011).name = "BPA for Application Server (update)"
+        BPA_Updates(10).kb = 2386667
+        BPA_Updates(10).name = "BPA for Application Server (update)"
 
 
-        BPA_Updates(WSS2008).kb = 2485986
-        BPA_Updates(WSS2008).name = "BPA for Hyper-V (update)"
+        BPA_Updates(11).kb = 2485986
+        BPA_Updates(11).name = "BPA for Hyper-V (update)"
 
-        ' WSS2008 is used only as the number 11, the highest index filled above.
-        NumberOfBPA_updates = WSS2008
+        ' 11 is the highest index filled above.
+        NumberOfBPA_updates = 11
     End Sub
     Sub Get_Driver_Updates()
 
@@ -617,13 +613,13 @@ Partial Module MainProgram
         Driver_Updates(9) = 2406705
 
 
-        Driver_Updates(SBS2011) = 2416007
+        Driver_Updates(10) = 2416007
 
 
-        Driver_Updates(WSS2008) = 2439181
+        Driver_Updates(11) = 2439181
 
 
-        Driver_Updates(WHS2011) = 2459268
+        Driver_Updates(12) = 2459268
 
 
         Driver_Updates(13) = 2460912
@@ -724,14 +720,14 @@ Partial Module MainProgram
         NFS_Updates(9) = 2462576
 
 
-        NFS_Updates(SBS2011) = 2662672
+        NFS_Updates(10) = 2662672
 
 
-        NFS_Updates(WSS2008) = 2675625
+        NFS_Updates(11) = 2675625
 
         ' Entries 8 and 9 are smaller than the ones before them, so the sort reorders the tail of
         ' this list.
-        NumberOfNFS_updates = WSS2008
+        NumberOfNFS_updates = 11
         Array.Sort(NFS_Updates, 1, NumberOfNFS_updates)
 
 
@@ -791,12 +787,12 @@ Partial Module MainProgram
         GroupP_Updates(9) = 2553771
 
 
-        GroupP_Updates(SBS2011) = 2561285
+        GroupP_Updates(10) = 2561285
 
 
-        GroupP_Updates(WSS2008) = 2581608
+        GroupP_Updates(11) = 2581608
 
-        GroupP_Updates(WHS2011) = 2603262
+        GroupP_Updates(12) = 2603262
 
         GroupP_Updates(13) = 2622802
         GroupP_Updates(14) = 2642947

@@ -25,13 +25,9 @@ Partial Module MainProgram
         Updates_included_in_SP1(6) = 951418
         Updates_included_in_SP1(8) = 953297
         Updates_included_in_SP1(9) = 954430
-        ' This slot and the next two are chosen by named constants rather than literal indices.
-        ' Whatever values those constants hold decide which slots are filled here. If one of them
-        ' equals a literal index used elsewhere in this list, one assignment replaces the other
-        ' without any error.
-        Updates_included_in_SP1(SBS2011) = 954664
-        Updates_included_in_SP1(WSS2008) = 955547
-        Updates_included_in_SP1(WHS2011) = 958685
+        Updates_included_in_SP1(10) = 954664
+        Updates_included_in_SP1(11) = 955547
+        Updates_included_in_SP1(12) = 958685
         Updates_included_in_SP1(13) = 959162
         Updates_included_in_SP1(14) = 959554
         Updates_included_in_SP1(15) = 968930

@@ -1,12 +1,5 @@
 Partial Module MainProgram
 
-    ''' <summary>
-    ''' These double as array slots 10 and 11. After the sort they no longer point at those two
-    ''' entries.
-    ''' </summary>
-    Public Const SBS2011 As Integer = 10
-    Public Const WSS2008 As Integer = 11
-
 
     ''' <summary>
     ''' IE9_is_installed and Foundation_is_x64 must be set before this runs. The array must already
@@ -34,12 +27,11 @@ Partial Module MainProgram
         ' 1) Office 2007
         GDR_Updates_to_Keep(9) = 2667402                                        ' SP1 In a few case also
         ' 2) Sharepoint recent cumulative ro rollup updates
-        GDR_Updates_to_Keep(SBS2011) = 2621440                                  ' Cumulative update package of 2010 Server now in use and up to date for SBS 2011 with SP1
-        GDR_Updates_to_Keep(WSS2008) = 2665364                                  ' June 2011 Cumulative Update for Microsoft Sharepoint Source Server 2007 (SP2).
+        GDR_Updates_to_Keep(10) = 2621440                                  ' Cumulative update package of 2010 Server now in use and up to date for SBS 2011 with SP1
+        GDR_Updates_to_Keep(11) = 2665364                                  ' June 2011 Cumulative Update for Microsoft Sharepoint Source Server 2007 (SP2).
 
-        ' Slots 1 to 11 are filled above, so the last used index equals WSS2008. Changing that
-        ' constant moves the count.
-        NumberOfGDR_Updates_to_Keep = WSS2008
+        ' Slots 1 to 11 are filled above.
+        NumberOfGDR_Updates_to_Keep = 11
 
         ' Just to take care of the one which may be or not present
         If IE9_is_installed = False Then

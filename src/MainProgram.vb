@@ -161,7 +161,7 @@ Partial Module MainProgram
     Public Install_time_length_of_input_file As Integer
 
     '----------------------------------------------------------------------------
-    Public WinType(12) As String
+    Public WinType(WHS2011) As String
     ''' <summary>
     ''' anztyps starts at 0 and may not exceed the 13 slots of WinType.
     ''' </summary>
@@ -182,6 +182,9 @@ Partial Module MainProgram
     Public Const W7Ex86 = 7
     Public Const W7Ex64I = 8
     Public Const W7Ex86I = 9
+    Public Const SBS2011 As Integer = 10
+    Public Const WSS2008 As Integer = 11
+    Public Const WHS2011 As Integer = 12
 
 #End Region
 
