@@ -18,7 +18,7 @@ Public Class DisplayError
     End Sub
 
 
-    Private Sub DisplayError1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyClass.Load
+    Private Sub DisplayError_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyClass.Load
 
         AddHandler timer1.Tick, AddressOf timer1_timer
         timer1.Interval = 500

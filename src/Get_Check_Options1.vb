@@ -852,7 +852,7 @@ Public Class Get_Check_Options1
     End Sub
 
     Private Sub Get_Options_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' This only shows or hides spsuperseded_NOT_RUN. Blinking starts only in Timer2_Change,
+        ' This only shows or hides spsuperseded_NOT_RUN. Blinking starts only in spsuperseded_NOT_RUN_TextChanged,
         ' when the label's Text changes.
         UpdateListVersion.Text = Melnetia_Update_List_version
         spsuperseded_NOT_RUN.Visible = RTM_FILES_FOUND
@@ -1021,11 +1021,11 @@ Public Class Get_Check_Options1
 
     End Sub
     ''' <summary>
-    ''' Despite its name, this handles Num_of_Bad_Found.TextChanged. Any non-empty text starts the
+    ''' Any non-empty text starts the
     ''' blink and shows both labels, and the first toggle comes after 1000 ms. Empty text stops the
     ''' timer and hides both labels.
     ''' </summary>
-    Private Sub Timer1_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Num_of_Bad_Found.TextChanged
+    Private Sub Num_of_Bad_Found_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Num_of_Bad_Found.TextChanged
         'bad-anzeige auslösen
         If Not Num_of_Bad_Found.Text = "" Then
             Timer1.Interval = 1000
@@ -1057,10 +1057,10 @@ Public Class Get_Check_Options1
     End Sub
 
     ''' <summary>
-    ''' This handles spsuperseded_NOT_RUN.TextChanged and is the only place Timer2 is started. When
+    ''' This is the only place Timer2 is started. When
     ''' RTM_FILES_FOUND is False, the label is hidden and the timer is stopped.
     ''' </summary>
-    Private Sub Timer2_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
+    Private Sub spsuperseded_NOT_RUN_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
         If RTM_FILES_FOUND Then
             Timer2.Start()
             Timer2.Interval = 1000

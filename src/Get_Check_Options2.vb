@@ -55,7 +55,7 @@ Public Class Get_Check_Options2
     ''' Check_GDR_LDR is usable only while both CheckBox_superseded and CheckBox_BF are checked.
     ''' USE_BF_CheckedChanged repeats this rule, so change both together.
     ''' </summary>
-    Private Sub Check1_click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_superseded.CheckedChanged
+    Private Sub CheckBox_superseded_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_superseded.CheckedChanged
 
         If CheckBox_superseded.Checked = True And CheckBox_BF.Checked = True Then
             Check_GDR_LDR.Enabled = True
@@ -143,7 +143,7 @@ Public Class Get_Check_Options2
 
             End If
 
-            ' Setting Checked can raise Check1_click, which may enable Check_GDR_LDR. The next two
+            ' Setting Checked can raise CheckBox_superseded_CheckedChanged, which may enable Check_GDR_LDR. The next two
             ' lines then reset Enabled, so they must stay after this one.
             CheckBox_superseded.Checked = Check_for_superseded
             Check_GDR_LDR.Enabled = Check_for_superseded
@@ -185,10 +185,10 @@ Public Class Get_Check_Options2
 
 
     ''' <summary>
-    ''' Despite its name, this handles Num_of_Bad_Found.TextChanged. Any non-empty text starts the
+    ''' Any non-empty text starts the
     ''' blinking. Empty text stops it and hides both the label and its caption.
     ''' </summary>
-    Private Sub Timer1_Change(sender As System.Object, e As System.EventArgs) Handles Num_of_Bad_Found.TextChanged
+    Private Sub Num_of_Bad_Found_TextChanged(sender As System.Object, e As System.EventArgs) Handles Num_of_Bad_Found.TextChanged
         If Num_of_Bad_Found.Text <> "" Then
             Timer1.Interval = 1000
             Timer1.Start()
@@ -219,10 +219,10 @@ Public Class Get_Check_Options2
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handles the label's TextChanged. Blinking starts only when the text
+    ''' Blinking starts only when the text
     ''' changes. Load sets the label's visibility but does not start Timer2.
     ''' </summary>
-    Private Sub Timer2_Change(sender As Object, e As System.EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
+    Private Sub spsuperseded_NOT_RUN_TextChanged(sender As Object, e As System.EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
         If RTM_FILES_FOUND Then
             Timer2.Start()
             Timer2.Interval = 1000

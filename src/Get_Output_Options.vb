@@ -111,7 +111,7 @@ Public Class Get_Output_Options
     ''' Checked from code never re-runs the folder check, and a click that checks the box is undone
     ''' here when the working folder is missing.
     ''' </summary>
-    Private Sub Create_Updater_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles Create_Updater.Click
+    Private Sub Create_Updater_Click(sender As System.Object, e As System.EventArgs) Handles Create_Updater.Click
         If Not My.Computer.FileSystem.DirectoryExists(Copy_to_Dir.Text) Then
             Create_Updater.Checked = False
             to_folder_not_found.Visible = True
@@ -191,7 +191,7 @@ Public Class Get_Output_Options
     ''' here fires its handler, which sets Notepad to true; Notepad is already true, so no further
     ''' event fires and the chain stops.
     ''' </summary>
-    Private Sub Check7_click(sender As Object, e As EventArgs) Handles Create_Outputfile_Notepad.CheckedChanged
+    Private Sub Create_Outputfile_Notepad_CheckedChanged(sender As Object, e As EventArgs) Handles Create_Outputfile_Notepad.CheckedChanged
         If Create_Outputfile_Notepad.Checked Then
             Create_Outputfile_Excel.Checked = False
             OpenFile.Text = "&Open BRITENIX-Output File with Notepad"
@@ -218,7 +218,7 @@ Public Class Get_Output_Options
     ''' <summary>
     ''' Mirror of the Notepad handler; see there for why the mutual updates do not loop.
     ''' </summary>
-    Private Sub Check6_click(sender As Object, e As EventArgs) Handles Create_Outputfile_Excel.CheckedChanged
+    Private Sub Create_Outputfile_Excel_CheckedChanged(sender As Object, e As EventArgs) Handles Create_Outputfile_Excel.CheckedChanged
         If Create_Outputfile_Excel.Checked Then
             Create_Outputfile_Notepad.Checked = False
             OpenFile.Text = "&Open BRITENIX-Output File with Excel"

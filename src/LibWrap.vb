@@ -4,6 +4,6 @@
 ''' </summary>
 Public Class LibWrap
     <Runtime.InteropServices.DllImport("kernel32.dll", EntryPoint:="GetVersionExA", CharSet:=Runtime.InteropServices.CharSet.Ansi, SetLastError:=True)>
-    Public Shared Function GetVersionEx2(ByRef osvi As OSVersionInfoEX) As Boolean
+    Public Shared Function GetVersionEx(ByRef osvi As OSVersionInfoEX) As Boolean
     End Function
 End Class

@@ -9,7 +9,7 @@ Partial Module MainProgram
         Dim x As Integer, y As Integer
         Dim Anz_Foundation_ref_Addition As Integer
         Dim Dateiname As String
-        Dim Aus As Long, Aus2 As Long, NumBytes As Long
+        Dim Aus As Long, Aus2 As Long, NumFoundInInput As Long
 
         Dim Parts() As String
         Dim Dir_of_Prog As String
@@ -54,14 +54,14 @@ Partial Module MainProgram
         Dim DirUp As String
         Dim NumAdd As Long, NumRemoveAll As Long
         Dim Admin_rights As Integer
-        Dim Werkzeug As Boolean, SP1 As Boolean
+        Dim OS_is_Server As Boolean, SP1 As Boolean
         Dim comArgs() As String
         Dim h As Get_FileName
         Dim NewerVers As Integer
         Dim Text As String
         Dim Installed2484031 As Boolean, Installed2416007 As Boolean, Installed2619234 As Boolean
         Dim Achtung As String
-        Dim MinusOne As Integer
+        Dim NewestInstalled As Integer
         Dim ITEMX As ListViewItem
         Dim r As Integer, k As Integer
 
@@ -77,7 +77,7 @@ Partial Module MainProgram
             notepadpath = ""
             ExcelCLSID = ""
             SP1 = False
-            Werkzeug = False
+            OS_is_Server = False
             WithLP_en_cab = False
             Test_ref = False
 
@@ -251,14 +251,14 @@ Partial Module MainProgram
             ' GetVersionEx requires the size field to hold the structure size before the call.
             ' Otherwise the call fails and every field stays zero.
             OSVersion.OSVersionInfoSize = Runtime.InteropServices.Marshal.SizeOf(OSVersion)
-            LibWrap.GetVersionEx2(OSVersion)
+            LibWrap.GetVersionEx(OSVersion)
 
             ' This tests for version 6.1 with service pack 1. Product types 2 and 3 are the domain
-            ' controller and server values of OSVERSIONINFOEX, so Werkzeug is set on server
+            ' controller and server values of OSVERSIONINFOEX, so OS_is_Server is set on server
             ' editions.
             If OSVersion.MajorVersion = 6 And OSVersion.MinorVersion = 1 And OSVersion.ServicePackMajor = 1 Then
                 SP1 = True
-                If OSVersion.ProductType = 2 Or OSVersion.ProductType = 3 Then Werkzeug = True
+                If OSVersion.ProductType = 2 Or OSVersion.ProductType = 3 Then OS_is_Server = True
             End If
 
             'Excel
@@ -303,7 +303,7 @@ Partial Module MainProgram
             ProgStart.Testlauf.Visible = False
             If SP1 Then
                 ProgStart.Testlauf.Visible = True
-                If Werkzeug Then
+                If OS_is_Server Then
                     ProgStart.Testlauf.Text = "W2008R2"
                 Else
                     ProgStart.Testlauf.Text = "Win7"
@@ -635,15 +635,15 @@ Geht_weiter:
                 Ana = FindFirst(PackSpezi(Speziq).KB, PackSpezi(Speziq).Name, "nocheck", PackSpezi(Speziq).ReleaseType, Ref, 1, y, Aus, Aus2)
 
                 ' An entry is added only when Ref lacks it. Indices 3-7 and 14-41 are added only
-                ' when the input has them, since NumBytes counts the input hits. Indices 1, 2 and
+                ' when the input has them, since NumFoundInInput counts the input hits. Indices 1, 2 and
                 ' all others are always added.
                 If Aus2 = 0 Then
-                    Ana = FindFirst(PackSpezi(Speziq).KB, PackSpezi(Speziq).Name, "nocheck", PackSpezi(Speziq).ReleaseType, Pack, 1, x, Aus, NumBytes)
+                    Ana = FindFirst(PackSpezi(Speziq).KB, PackSpezi(Speziq).Name, "nocheck", PackSpezi(Speziq).ReleaseType, Pack, 1, x, Aus, NumFoundInInput)
 
                     Select Case Speziq
                         Case 1, 2
                         Case 3, 4, 5, 6, 7, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24, 25, 26, 27, 28, 29, 30, 31, 32, 33, 34, 35, 36, 37, 38, 39, 40, 41
-                            If NumBytes = 0 Then Continue For
+                            If NumFoundInInput = 0 Then Continue For
                     End Select
                     y = y + 1
                     ' These additions are counted separately so the dialogs can show reference
@@ -2324,17 +2324,17 @@ Skip_uninstallpackages:
                                 FirstUpdate = ab
                                 .Is_Superseded = True
                                 .SupersedingUpdates = Superseded(ab).Newest
-                                ' Going by the texts set below, MinusOne is 1 when all superseding
+                                ' Going by the texts set below, NewestInstalled is 1 when all superseding
                                 ' updates are installed, 0 when only some are, and -1 when none
                                 ' are.
-                                MinusOne = test_if_all_newest_updates_are_installed(Pack, x, Superseded(ab).Newest, .MissingSupersedingUpdates)
+                                NewestInstalled = test_if_all_newest_updates_are_installed(Pack, x, Superseded(ab).Newest, .MissingSupersedingUpdates)
                                 Select Case .StatusOfPack
 
                                     Case "OK", "IGNORE", "REMOVE", "REMOVE/ADD"
 
                                         If Check_for_superseded Then
                                             .StatusInfoOfPack += "This update is superseded. "
-                                            Select Case MinusOne
+                                            Select Case NewestInstalled
                                                 Case 1
                                                     .StatusInfoOfPack += "You can REMOVE it! All of the superseding updates are installed. "
                                                     .StatusOfPack = "REMOVE"
@@ -2354,7 +2354,7 @@ Skip_uninstallpackages:
                                             Else
                                                 .StatusInfoOfPack += "This update is superseded. "
                                             End If
-                                            Select Case MinusOne
+                                            Select Case NewestInstalled
                                                 Case 1
                                                     .StatusInfoOfPack += "All of the superseding updates are installed. "
                                                 Case 0
@@ -2375,7 +2375,7 @@ Skip_uninstallpackages:
                                         Else
                                             .StatusInfoOfPack += "Nevertheless, this update is superseded. "
                                         End If
-                                        Select Case MinusOne
+                                        Select Case NewestInstalled
                                             Case 1
                                                 .StatusInfoOfPack += "All of the superseding updates are installed. "
                                             Case 0
@@ -2387,7 +2387,7 @@ Skip_uninstallpackages:
                                     Case "OK/LDR", "OK/GDR", "ADD/GDR", "ADD/LDR"
 
                                         .StatusInfoOfPack += "Nevertheless, this update is superseded. "
-                                        Select Case MinusOne
+                                        Select Case NewestInstalled
                                             Case 1
                                                 .StatusInfoOfPack += "All of the superseding updates are installed. "
                                             Case 0

@@ -69,7 +69,7 @@ Partial Module MainProgram
                 ' Other errors are ignored and the loop exits without deleting the file.
                 If Err.Number = 57 Then
                     Answer = MsgBox(Err.Description & vbCrLf & vbCrLf, vbRetryCancel + vbQuestion)
-                    If Answer = 4 Then
+                    If Answer = MsgBoxResult.Retry Then
                         'retry
                         Continue Do
                     Else
@@ -106,7 +106,7 @@ Partial Module MainProgram
             Catch ex As Exception
                 If Err.Number = 57 Then
                     Answer = MsgBox(Err.Description & vbCrLf & vbCrLf, vbRetryCancel + vbQuestion)
-                    If Answer = 4 Then
+                    If Answer = MsgBoxResult.Retry Then
                         Continue Do
                     Else
                         End
@@ -132,30 +132,30 @@ Partial Module MainProgram
     Public Sub SortPack(ByRef datalines As Long, ByRef Pack() As Package)
         Dim KBarr(datalines - 1) As Long
         Dim indexarr(datalines - 1) As Long
-        Dim Answer As Long
+        Dim i As Long
         Dim First As Long, Last As Long
         Dim dummy As Long
         Dim Pack2() As Package
         ReDim Pack2(datalines)
 
-        For Answer = 0 To datalines - 1
-            KBarr(Answer) = Pack(Answer + 1).KB
-            indexarr(Answer) = Answer + 1
-        Next Answer
+        For i = 0 To datalines - 1
+            KBarr(i) = Pack(i + 1).KB
+            indexarr(i) = i + 1
+        Next i
         ' Sorts the KB keys and carries the original 1-based indexes along, so Pack can be rebuilt
         ' in KB order without sorting the structures themselves.
         System.Array.Sort(KBarr, indexarr)
 
-        For Answer = 1 To datalines
-            Pack2(Answer) = Pack(indexarr(Answer - 1))
-        Next Answer
-        For Answer = 1 To datalines
-            Pack(Answer) = Pack2(Answer)
-        Next Answer
+        For i = 1 To datalines
+            Pack2(i) = Pack(indexarr(i - 1))
+        Next i
+        For i = 1 To datalines
+            Pack(i) = Pack2(i)
+        Next i
 
-        For Answer = 1 To (datalines - 1)
+        For i = 1 To (datalines - 1)
             'find matching KBb
-            First = FindFirst(Pack(Answer).KB, "nocheck", "nocheck", "nocheck", Pack, Answer, datalines, Last, dummy)
+            First = FindFirst(Pack(i).KB, "nocheck", "nocheck", "nocheck", Pack, i, datalines, Last, dummy)
             If dummy > 1 Then
                 For dummy = First To (Last - 1)
                     For First = dummy + 1 To Last
@@ -170,12 +170,12 @@ Partial Module MainProgram
                 Next dummy
                 ' Jumps past the group; the Next then starts at the first entry after it.
                 ' FindFirst only finds adjacent entries because Pack is now sorted by KB.
-                Answer = Last
+                i = Last
             End If
-        Next Answer
-        For Answer = 1 To (datalines - 1)
+        Next i
+        For i = 1 To (datalines - 1)
             'find matching KBb
-            First = FindFirst(Pack(Answer).KB, Pack(Answer).Name, "nocheck", "nocheck", Pack, Answer, datalines, Last, dummy)
+            First = FindFirst(Pack(i).KB, Pack(i).Name, "nocheck", "nocheck", Pack, i, datalines, Last, dummy)
             If dummy > 1 Then
                 For dummy = First To (Last - 1)
                     For First = dummy + 1 To Last
@@ -197,9 +197,9 @@ Partial Module MainProgram
                         End Select
                     Next First
                 Next dummy
-                Answer = Last
+                i = Last
             End If
-        Next Answer
+        Next i
     End Sub
 
     ''' <summary>
@@ -207,27 +207,27 @@ Partial Module MainProgram
     ''' test off; version is matched against VersionText.
     ''' </summary>
     Public Function FindFirst(KBsearch As Long, NameSearch As String, VersionSearch As String, ReleaseTypeSearch As String, ByRef Pack() As Package, StartIndex As Long, EndIndex As Long, ByRef LastFound As Long, ByRef NumFound As Long) As Long
-        Dim Answer As Long
+        Dim i As Long
         FindFirst = 0
 
         LastFound = 0
         NumFound = 0
-        For Answer = StartIndex To EndIndex
-            If (Pack(Answer).KB = KBsearch And (Pack(Answer).ReleaseType = ReleaseTypeSearch Or ReleaseTypeSearch = "nocheck") And (Pack(Answer).VersionText = VersionSearch Or VersionSearch = "nocheck")) Then
+        For i = StartIndex To EndIndex
+            If (Pack(i).KB = KBsearch And (Pack(i).ReleaseType = ReleaseTypeSearch Or ReleaseTypeSearch = "nocheck") And (Pack(i).VersionText = VersionSearch Or VersionSearch = "nocheck")) Then
                 If (NameSearch = "nocheck") Then
-                    If FindFirst = 0 Then FindFirst = Answer
-                    LastFound = Answer
+                    If FindFirst = 0 Then FindFirst = i
+                    LastFound = i
                     NumFound += 1
-                ElseIf Pack(Answer).Name = NameSearch Then
-                    If FindFirst = 0 Then FindFirst = Answer
-                    LastFound = Answer
+                ElseIf Pack(i).Name = NameSearch Then
+                    If FindFirst = 0 Then FindFirst = i
+                    LastFound = i
                     NumFound += 1
                 End If
             End If
             ' The scan stops at the first larger KB, so Pack must already be sorted by KB from
             ' StartIndex on; otherwise later matches are missed.
-            If Pack(Answer).KB > KBsearch Then Exit For
-        Next Answer
+            If Pack(i).KB > KBsearch Then Exit For
+        Next i
     End Function
 
 End Module

@@ -69,15 +69,15 @@ Partial Module MainProgram
 
         Dim headeri As String
 
-        Dim widthofVersionField As Integer
+        Dim widthofInstallTimeField As Integer
 
-        Dim UNICODE1 As New System.Text.UnicodeEncoding
-        Dim UNICODE2 As New System.Text.ASCIIEncoding
+        Dim UTF16LE As New System.Text.UnicodeEncoding
+        Dim ASCII As New System.Text.ASCIIEncoding
 
-        Dim x2 As System.Text.Encoding
+        Dim FileEncoding As System.Text.Encoding
         ' With ASCIIEncoding every byte above 127 decodes to "?", so only text made of plain ASCII
         ' characters can match the headers.
-        x2 = UNICODE2
+        FileEncoding = ASCII
 
         ' Exact comparison, including the trailing space. For "ReferenceFile " no file is read,
         ' and ainput must already hold the split lines, in the same CR-split form.
@@ -92,13 +92,13 @@ Partial Module MainProgram
                 ' UnicodeEncoding decodes little-endian. Any other start is decoded as ASCII.
                 If line = Chr(255) & Chr(254) Then
                     eoftxt = True
-                    x2 = UNICODE1
+                    FileEncoding = UTF16LE
                 End If
             End If
             FileClose(1)
 
 
-            Reader = My.Computer.FileSystem.OpenTextFileReader(FileIn, x2)
+            Reader = My.Computer.FileSystem.OpenTextFileReader(FileIn, FileEncoding)
             ' The String argument converts to its first Char, so the text is split on CR alone.
             ' Every element after the first keeps the LF that followed that CR, which is why a
             ' leading vbLf is stripped from the next element before it is read.
@@ -271,12 +271,12 @@ others:
         ' Width of the last column, the install time. It runs from two characters after the third
         ' bar to the end of the separator line; a 163-character line with its last bar at 146
         ' gives 16.
-        widthofVersionField = linelength(0) - (linelength(3) + 2) + 1
+        widthofInstallTimeField = linelength(0) - (linelength(3) + 2) + 1
 
         If FileType <> "ReferenceFile " Then
             ' Only the system's own listing sets this shared width; a reference file leaves it
             ' unchanged.
-            Install_time_length_of_input_file = widthofVersionField
+            Install_time_length_of_input_file = widthofInstallTimeField
         End If
 
 
@@ -311,11 +311,11 @@ others:
             p.ReleaseType = RTrim(p.ReleaseType)
 
             ' An empty install-time cell gives an empty InstallTime rather than spaces.
-            If RTrim(Mid((line), linelength(3) + 2, widthofVersionField)) <> "" Then
+            If RTrim(Mid((line), linelength(3) + 2, widthofInstallTimeField)) <> "" Then
 
-                package4 = RTrim(Mid((line), linelength(3) + 2, widthofVersionField))
+                package4 = RTrim(Mid((line), linelength(3) + 2, widthofInstallTimeField))
 
-                If widthofVersionField <= 16 Then
+                If widthofInstallTimeField <= 16 Then
                     p.InstallTime = package4
                 Else
                     p.InstallTime = package4

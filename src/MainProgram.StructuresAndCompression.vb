@@ -99,7 +99,7 @@ Partial Module MainProgram
     ''' Unpacks a gzip byte array into its text lines. tempText starts with 2001 lines and grows for
     ''' a longer list.
     ''' </summary>
-    Public Function Decrompress_Ref(ByRef Reference_file() As Byte) As String()
+    Public Function Decompress_Ref(ByRef Reference_file() As Byte) As String()
         Dim tempText(2000) As String
         Dim gzPakI As IO.Compression.GZipStream
         Dim msNew As MemoryStream
@@ -125,12 +125,12 @@ Partial Module MainProgram
         ' Trims the array to the lines read: 3 lines leave zeile at 2 and an array of 3, and an
         ' empty stream leaves zeile at -1 and a zero-length array.
         ReDim Preserve tempText(zeile)
-        Decrompress_Ref = tempText
+        Decompress_Ref = tempText
     End Function
     ''' <summary>
     ''' File.Create replaces any file already at that path.
     ''' </summary>
-    Public Sub Crompress_Ref(ByRef Reference_file As String)
+    Public Sub Compress_Ref(ByRef Reference_file As String)
         Dim InText() As String
         Dim gzPakO As IO.Compression.GZipStream
         Dim PakSW As StreamWriter

@@ -22,7 +22,7 @@ Public Class ProgramStart
     ''' Both flags are reset here, so closing by the title bar leaves both False, while Esc counts
     ''' as No through CancelButton.
     ''' </summary>
-    Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ProgramStart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         UpdateListVersion.Text = Melnetia_Update_List_version
         JaClicked = False
         NeinClicked = False

@@ -57,7 +57,7 @@ Public Class RuleTests
         Using writer As New StreamWriter(New Compression.GZipStream(packed, Compression.CompressionMode.Compress))
             writer.Write(String.Join(vbLf, lines))
         End Using
-        Assert.Equal(lines, MainProgram.Decrompress_Ref(packed.ToArray()))
+        Assert.Equal(lines, MainProgram.Decompress_Ref(packed.ToArray()))
     End Sub
 
     <Fact>
