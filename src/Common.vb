@@ -1,4 +1,3 @@
-Imports Microsoft.VisualBasic
 ''' <summary>
 ''' Dim fields are public; inside this namespace, Version means this, not System.Version.
 ''' </summary>
@@ -16,9 +15,3 @@ Public Structure Update_links
     Dim cab As Boolean
 End Structure
 
-#Region "subs_and_functions"
-
-
-
-
-#End Region

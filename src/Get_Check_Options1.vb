@@ -6,7 +6,6 @@
 ''' restore them when cleared.
 ''' </summary>
 Public Class Get_Check_Options1
-    Dim blick As String
     ''' <summary>
     ''' Each of these holds the state of a box saved when a master box is checked, and is put back
     ''' when that master box is cleared.
@@ -29,7 +28,6 @@ Public Class Get_Check_Options1
     Dim OLD_Check_for_ClientBPA_Checked As Boolean
     Dim OLD_Check_for_WinMan_Checked As Boolean
     Dim OLD_Check_for_Server_Addition_Checked As Boolean
-    Dim OLD_Check_for_Server_Addition_Enabled As Boolean
     Dim OLD_Check_for_ADFS_Checked As Boolean
     Dim OLD_Check_for_MediaServer_Checked As Boolean
     Dim OLD_Check_for_ServerBPA_Checked As Boolean

@@ -1,6 +1,5 @@
 Public Class Get_Check_Options2
 
-    Private blick As String
     ''' <summary>
     ''' This holds Check_GDR_LDR's state while the box is forced off, so it can be restored later.
     ''' It starts False.

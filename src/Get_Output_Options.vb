@@ -41,11 +41,10 @@ Public Class Get_Output_Options
     End Sub
 
     Private Sub Get_Options_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim prg_end As String = "Program End"
         ShowOverview.Text = "Show Overview"
         ' When the title starts with "Program End", setup is skipped and only the click flags
         ' below are reset.
-        If Testlauf.Text.StartsWith(prg_end) Then
+        If Testlauf.Text.StartsWith("Program End") Then
             'Do Nothing
         Else
             With getop2
@@ -98,7 +97,6 @@ Public Class Get_Output_Options
             Copy_to_Dir.BackColor = Color.Red
             ' No updater script is offered without an existing working folder.
             Create_Updater.Checked = False
-            to_folder_not_found.Visible = True
             to_folder_not_found.Visible = True
         Else
             Copy_to_Dir.BackColor = old_back_color

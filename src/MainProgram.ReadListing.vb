@@ -1,8 +1,4 @@
 Option Explicit On
-Imports System
-Imports Microsoft.VisualBasic
-Imports System.Windows.Forms
-Imports Microsoft.Win32
 
 Partial Module MainProgram
 
@@ -48,11 +44,9 @@ Partial Module MainProgram
 
 
         Dim eof2 As Boolean
-        Dim eoftxt As Object
 
         Dim linenumber2 As Long
 
-        Dim packidline2 As String
         Dim IsPackage_for_KB As Boolean
         Dim IsMicrosoft_Windows As Boolean
         Dim IsLDR_Pack As Boolean
@@ -91,7 +85,6 @@ Partial Module MainProgram
                 ' The two bytes FF FE are the UTF-16 little-endian byte-order mark, and
                 ' UnicodeEncoding decodes little-endian. Any other start is decoded as ASCII.
                 If line = Chr(255) & Chr(254) Then
-                    eoftxt = True
                     FileEncoding = UTF16LE
                 End If
             End If
@@ -284,7 +277,6 @@ others:
         eof2 = linenumber2 >= ainput.Length
         Do Until eof2
             p = Pack0
-            packidline2 = CStr(eofline2 + 1)
             line = ainput(linenumber2)
             linenumber2 += 1
 
@@ -391,8 +383,8 @@ others:
                     ' A name that is not exactly the digits Val reads, such as "976902x", is
                     ' tagged with a negative KB (-976902). The exception is "<digits>-TopLevel",
                     ' which becomes a Windows package and goes through the name table below.
-                    If Not (CStr(KB) = p.Name) Or p.StatusOfPack = "BAD" Then
-                        If CStr(KB) & "-TopLevel" = p.Name Then
+                    If Not (KB = p.Name) Or p.StatusOfPack = "BAD" Then
+                        If KB & "-TopLevel" = p.Name Then
                             IsPackage_for_KB = False
                             IsMicrosoft_Windows = True
                             p.KB = CLng(KB)

@@ -1,8 +1,5 @@
-Imports System.Security.Permissions
 Imports System.Runtime.InteropServices
 Imports System.IO
-Imports System.Security
-Imports System.Windows.Forms
 
 ''' <summary>
 ''' Fields are marshalled in declared order, with CSDVersion as an inline buffer of 128 characters,
@@ -92,7 +89,6 @@ Public Structure Super
     Dim Nr As Long
     Dim Newest As String
 End Structure
-'End Structures
 Partial Module MainProgram
 
     ''' <summary>

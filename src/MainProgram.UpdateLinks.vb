@@ -1,6 +1,3 @@
-Imports UpdateChecker.DelegateClass
-Imports UpdateChecker.UpdateClass
-
 Partial Module MainProgram
 
     '####################################################################################################################################################################################################################################
@@ -19,8 +16,6 @@ Partial Module MainProgram
         ' reuses it.
         Dim J As Integer
         Dim k As Integer
-        Dim l As Integer
-        Dim m As Integer
 
 
         ' Override records applied to table entries with the same Nr. An entry with a URL replaces

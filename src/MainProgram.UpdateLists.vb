@@ -1,9 +1,3 @@
-Imports System.Security.Cryptography.MD5
-
-Imports System.IO
-
-Imports Microsoft.Win32
-
 Partial Module MainProgram
 
     Public Const SystemReadiness As String = "SystemReadiness"
