@@ -18,7 +18,7 @@ Partial Module MainProgram
         Dim Copierneu As Boolean
         Dim DirInfo As System.IO.DirectoryInfo
         Dim DoNotIgnoreAny As Boolean, WithLP_en_cab As Boolean, Test_ref As Boolean
-        Dim excelinstpath As String, FileEnd As String
+        Dim excelinstpath As String, InputName As String
         Dim ExcelOK As Boolean
         Dim Out_File As String
         Dim w As System.IO.StreamWriter
@@ -27,7 +27,7 @@ Partial Module MainProgram
         Dim Debug_weit As Boolean
         Dim TimerStart As Point
         Dim ProgStart As ProgramStart
-        Dim XX As Long, FileZ As Long, q As Long, Ana As Long, b As Long, FirstUpdate As Long
+        Dim XX As Long, FileSize As Long, q As Long, Ana As Long, b As Long, FirstUpdate As Long
         Dim u As Long, js As Long, j As Long, a1 As Long, ab As Long, x2 As Long, z2 As Long
         Dim Speziq As Long, Spalte As Long, KBAbs As Long, SupNr As Long
         Dim ghacklink0 As String, FoundationInp As String, FoundationRef As String
@@ -58,7 +58,7 @@ Partial Module MainProgram
         Dim comArgs() As String
         Dim h As Get_FileName
         Dim NewerVers As Integer
-        Dim Text As String
+        Dim ReleaseTypeSearch As String
         Dim Installed2484031 As Boolean, Installed2416007 As Boolean, Installed2619234 As Boolean
         Dim Achtung As String
         Dim NewestInstalled As Integer
@@ -183,7 +183,7 @@ Partial Module MainProgram
 
             Dir_Repo = ""
             DirUp = ""
-            FileEnd = ""
+            InputName = ""
             AnzArgs = My.Application.CommandLineArgs.Count
             ' Recognised options are blanked in comArgs. The first argument left non-empty becomes
             ' the input file name.
@@ -240,7 +240,7 @@ Partial Module MainProgram
                 Next
                 For u = 0 To AnzArgs - 1
                     If comArgs(u) <> "" Then
-                        FileEnd = comArgs(u)
+                        InputName = comArgs(u)
                         Exit For
                     End If
                 Next
@@ -323,7 +323,7 @@ Partial Module MainProgram
                 GoTo Programmende
             End If
 
-            If FileEnd = "" Then
+            If InputName = "" Then
                 h = New Get_FileName
 
                 h.Testlauf.Text = ProgStart.Testlauf.Text
@@ -341,15 +341,15 @@ Partial Module MainProgram
                     h.No_admin_rights_warning.Visible = True
                     h.Label1.Text = vbCrLf & vbCrLf & "No packages.txt file specified on command line!"
                     h.Label2.Text = "SP1 found on your system! Create the Packages-file automatically?"
-                    FileEnd = DirInfo.FullName & "\packages.txt"
-                    h.FileName.Text = FileEnd
+                    InputName = DirInfo.FullName & "\packages.txt"
+                    h.FileName.Text = InputName
                     h.FileName.ReadOnly = True
                     h.Browse_Button.Visible = False
                     h.Browse_Button.TabStop = False
                     h.OK_Button.Text = "Yes"
                     h.OK_Button.Image = My.Resources.Icon_74_1
                     h.CANCEL_Button.Text = "No"
-                    FileEnd = h.FileName.Text
+                    InputName = h.FileName.Text
                     h.ShowDialog()
 
                     If JaClicked Then
@@ -358,9 +358,9 @@ Partial Module MainProgram
                         ' packages.txt is complete before it is read.
                         FileOpen(5, "GetPackages.cmd", OpenMode.Output, OpenAccess.Write, OpenShare.LockReadWrite)
                         PrintLine(5, "@echo off")
-                        PrintLine(5, "echo Calling Dism to get file : " & FileEnd)
+                        PrintLine(5, "echo Calling Dism to get file : " & InputName)
                         PrintLine(5, "echo please wait")
-                        PrintLine(5, "dism /online /get-packages /format:table /English  >""" & FileEnd & """")
+                        PrintLine(5, "dism /online /get-packages /format:table /English  >""" & InputName & """")
                         FileClose(5)
 
 10:                     Shell("GetPackages.cmd", AppWinStyle.NormalNoFocus, True)
@@ -393,34 +393,34 @@ Partial Module MainProgram
                 If Not JaClicked Then
                     GoTo Programmende
                 End If
-                FileEnd = h.FileName.Text
+                InputName = h.FileName.Text
             End If
 Geht_weiter:
 
             ' InStrRev with start -1 searches from the end. With no dot, ".TXT" is appended. With
             ' a trailing dot, the dot is dropped first. Otherwise the name is used as given, e.g.
             ' "C:\kb\packages.txt" reads that file and writes "C:\kb\packages_OUT.TXT".
-            XX = InStrRev(FileEnd, ".", -1)
+            XX = InStrRev(InputName, ".", -1)
 
             Select Case XX
                 Case 0
-                    Dateiname = FileEnd & ".TXT"
-                    Out_File = FileEnd & "_OUT.TXT"
-                Case Len(FileEnd)
-                    FileEnd = Left(FileEnd, XX - 1)
-                    Dateiname = FileEnd & ".TXT"
-                    Out_File = FileEnd & "_OUT.TXT"
+                    Dateiname = InputName & ".TXT"
+                    Out_File = InputName & "_OUT.TXT"
+                Case Len(InputName)
+                    InputName = Left(InputName, XX - 1)
+                    Dateiname = InputName & ".TXT"
+                    Out_File = InputName & "_OUT.TXT"
                 Case Else
-                    Dateiname = FileEnd
-                    Out_File = Mid(FileEnd, 1, XX - 1) & "_OUT.TXT"
+                    Dateiname = InputName
+                    Out_File = Mid(InputName, 1, XX - 1) & "_OUT.TXT"
             End Select
 
             If Not My.Computer.FileSystem.FileExists(Dateiname) Then
                 GoTo Datei_not_found
             End If
 
-            FileZ = My.Computer.FileSystem.GetFileInfo(Dateiname).Length
-            If FileZ = 0 Then
+            FileSize = My.Computer.FileSystem.GetFileInfo(Dateiname).Length
+            If FileSize = 0 Then
                 GoTo Datei_empty
             End If
 
@@ -1501,16 +1501,16 @@ Naechstes_Update:
                 End If
 
                 With Ref(js)
-                    Text = ""
+                    ReleaseTypeSearch = ""
                     If .ReleaseType = "Update" Or .ReleaseType = "Hotfix" Or .ReleaseType = "Security Update" Then
-                        Text = "nocheck"
+                        ReleaseTypeSearch = "nocheck"
                     Else
-                        Text = .ReleaseType
+                        ReleaseTypeSearch = .ReleaseType
                     End If
                     ' Updates, hotfixes and security updates are matched without their release
                     ' type. A package listed under another of these three types therefore still
                     ' counts as present.
-                    Ana = FindFirst(.KB, .Name, "nocheck", Text, Pack, FirstUpdate, x, Aus, Aus2)
+                    Ana = FindFirst(.KB, .Name, "nocheck", ReleaseTypeSearch, Pack, FirstUpdate, x, Aus, Aus2)
 
                     'Ignored packages are only counted
                     If .KB = 976932 And Not DoNotIgnoreAny Then
@@ -1618,7 +1618,7 @@ Naechstes_Update:
 
                         ' Several reference entries can share this KB, name and type. The search
                         ' runs again from js to collect the whole group.
-                        Ana = FindFirst(.KB, .Name, "nocheck", Text, Ref, js, y, Aus, Aus2)
+                        Ana = FindFirst(.KB, .Name, "nocheck", ReleaseTypeSearch, Ref, js, y, Aus, Aus2)
                         If Aus2 = 1 Then
                             b = js
                         Else
