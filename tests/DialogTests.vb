@@ -91,7 +91,7 @@ Public Class OptionBoxRuleTests
     Public Sub MasterBoxesLeaveTheBoxesLockedAsNotApplicableUnchecked()
         Try
             ' Server Core: WUA cannot be installed.
-            MainProgram.FoundationTypeInp = 2
+            MainProgram.FoundationTypeInp = MainProgram.W2008R2CORE
             Using form As New Get_Check_Options1()
                 form.Show()
                 Assert.False(form.Check_for_WUA.Enabled)
@@ -100,7 +100,7 @@ Public Class OptionBoxRuleTests
                 Assert.True(form.Check_for_ServerAddition.Checked)
             End Using
             ' Embedded: Fmapi and Windows Activation don't apply.
-            MainProgram.FoundationTypeInp = 6
+            MainProgram.FoundationTypeInp = MainProgram.W7Ex64
             MainProgram.Foundation_is_Embedded = True
             Using form As New Get_Check_Options1()
                 form.Show()
@@ -121,7 +121,7 @@ Public Class OptionBoxRuleTests
     Public Sub GdrLdrAndRemoteFxStayLockedWhileTheirGatesAreOff()
         Try
             ' Server 2008 R2 Core: Hyper-V applies, remoteFX doesn't.
-            MainProgram.FoundationTypeInp = 2
+            MainProgram.FoundationTypeInp = MainProgram.W2008R2CORE
             MainProgram.Check_for_superseded = True
             Using form As New Get_Check_Options2()
                 ' Main unchecks the forced LDR box before the dialog first shows when no LDR package is counted.
