@@ -1,4 +1,3 @@
-Imports UpdateChecker.MainProgram
 Public Class Get_Output_Options
     Private Old_Create_Updater_Checked As Boolean = True
     Private Old_Limit_to_75_Checked As Boolean = True
@@ -67,9 +66,9 @@ Public Class Get_Output_Options
                 Create_Outputfile_Excel.Enabled = True
                 Create_Outputfile_Excel.Checked = False
                 Create_Outputfile_Notepad.Checked = True
-                Program_to_Open_with_Icon.Image = My.Resources.Resources.Notepad
+                Program_to_Open_with_Icon.Image = My.Resources.Notepad
             Else
-                Program_to_Open_with_Icon.Image = My.Resources.Resources.Excel
+                Program_to_Open_with_Icon.Image = My.Resources.Excel
             End If
         End If
         ' Reset on every load so a result from an earlier showing of the form is not read again.
@@ -193,7 +192,7 @@ Public Class Get_Output_Options
         If Create_Outputfile_Notepad.Checked Then
             Create_Outputfile_Excel.Checked = False
             OpenFile.Text = "&Open BRITENIX-Output File with Notepad"
-            Program_to_Open_with_Icon.Image = My.Resources.Resources.Notepad
+            Program_to_Open_with_Icon.Image = My.Resources.Notepad
             If Not Open_in_Notepad_possible Then
                 OpenFile.Checked = False
                 OpenFile.Enabled = False
@@ -203,7 +202,7 @@ Public Class Get_Output_Options
         Else
             Create_Outputfile_Excel.Checked = True
             OpenFile.Text = "&Open BRITENIX-Output File with Excel"
-            Program_to_Open_with_Icon.Image = My.Resources.Resources.Excel
+            Program_to_Open_with_Icon.Image = My.Resources.Excel
             If Not Open_in_Excel_possible Then
                 OpenFile.Checked = False
                 OpenFile.Enabled = False
@@ -220,7 +219,7 @@ Public Class Get_Output_Options
         If Create_Outputfile_Excel.Checked Then
             Create_Outputfile_Notepad.Checked = False
             OpenFile.Text = "&Open BRITENIX-Output File with Excel"
-            Program_to_Open_with_Icon.Image = My.Resources.Resources.Excel
+            Program_to_Open_with_Icon.Image = My.Resources.Excel
             If Not Open_in_Excel_possible Then
                 OpenFile.Checked = False
                 OpenFile.Enabled = False
@@ -230,7 +229,7 @@ Public Class Get_Output_Options
         Else
             Create_Outputfile_Notepad.Checked = True
             OpenFile.Text = "&Open BRITENIX-Output File with Notepad"
-            Program_to_Open_with_Icon.Image = My.Resources.Resources.Notepad
+            Program_to_Open_with_Icon.Image = My.Resources.Notepad
             If Not Open_in_Notepad_possible Then
                 OpenFile.Checked = False
                 OpenFile.Enabled = False
