@@ -21,7 +21,7 @@ Public Structure OSVersionInfoEX
 End Structure
 Public Structure Applies
     Dim foundation As Integer ' (Key in Counter List)
-    Dim Number_off_Appies As Integer ' Number of Chidren Apply
+    Dim Number_of_Applies As Integer ' Number of Chidren Apply
     Dim KBNumbers() As Long
 End Structure
 Public Structure KB_and_Name
