@@ -27,8 +27,8 @@ Partial Module MainProgram
         ' 1) Office 2007
         GDR_Updates_to_Keep(9) = 2667402                                        ' SP1 In a few case also
         ' 2) Sharepoint recent cumulative ro rollup updates
-        GDR_Updates_to_Keep(10) = 2621440                                  ' Cumulative update package of 2010 Server now in use and up to date for SBS 2011 with SP1
-        GDR_Updates_to_Keep(11) = 2665364                                  ' June 2011 Cumulative Update for Microsoft Sharepoint Source Server 2007 (SP2).
+        GDR_Updates_to_Keep(10) = 2621440                                       ' Cumulative update package of 2010 Server now in use and up to date for SBS 2011 with SP1
+        GDR_Updates_to_Keep(11) = 2665364                                       ' June 2011 Cumulative Update for Microsoft Sharepoint Source Server 2007 (SP2).
 
         ' Slots 1 to 11 are filled above.
         NumberOfGDR_Updates_to_Keep = 11
