@@ -1019,9 +1019,8 @@ Public Class Get_Check_Options1
 
     End Sub
     ''' <summary>
-    ''' Any non-empty text starts the
-    ''' blink and shows both labels, and the first toggle comes after 1000 ms. Empty text stops the
-    ''' timer and hides both labels.
+    ''' Any non-empty text starts the blink and shows both labels, and the first toggle comes after
+    ''' 1000 ms. Empty text stops the timer and hides both labels.
     ''' </summary>
     Private Sub Num_of_Bad_Found_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Num_of_Bad_Found.TextChanged
         'bad-anzeige auslösen
@@ -1055,8 +1054,8 @@ Public Class Get_Check_Options1
     End Sub
 
     ''' <summary>
-    ''' This is the only place Timer2 is started. When
-    ''' RTM_FILES_FOUND is False, the label is hidden and the timer is stopped.
+    ''' This is the only place Timer2 is started. When RTM_FILES_FOUND is False, the label is hidden
+    ''' and the timer is stopped.
     ''' </summary>
     Private Sub spsuperseded_NOT_RUN_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
         If RTM_FILES_FOUND Then

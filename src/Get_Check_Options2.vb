@@ -184,8 +184,8 @@ Public Class Get_Check_Options2
 
 
     ''' <summary>
-    ''' Any non-empty text starts the
-    ''' blinking. Empty text stops it and hides both the label and its caption.
+    ''' Any non-empty text starts the blinking. Empty text stops it and hides both the label and its
+    ''' caption.
     ''' </summary>
     Private Sub Num_of_Bad_Found_TextChanged(sender As System.Object, e As System.EventArgs) Handles Num_of_Bad_Found.TextChanged
         If Num_of_Bad_Found.Text <> "" Then
@@ -218,8 +218,8 @@ Public Class Get_Check_Options2
     End Sub
 
     ''' <summary>
-    ''' Blinking starts only when the text
-    ''' changes. Load sets the label's visibility but does not start Timer2.
+    ''' Blinking starts only when the text changes. Load sets the label's visibility but does not
+    ''' start Timer2.
     ''' </summary>
     Private Sub spsuperseded_NOT_RUN_TextChanged(sender As Object, e As System.EventArgs) Handles spsuperseded_NOT_RUN.TextChanged
         If RTM_FILES_FOUND Then
